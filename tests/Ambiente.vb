@@ -1,0 +1,126 @@
+Imports Npgsql
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>The application as the tests see it: messages are recorded, questions take the queued answers.</summary>
+Public Class TestApp
+  Inherits CLE__APP
+
+  Public Messaggi As New List(Of String)
+  ''' <summary>Answers to the next questions: a DialogResult for Yes/No, a String for InputBoxNew.</summary>
+  Public Risposte As New Queue(Of Object)
+
+  Public Overrides Sub MsgBoxInfo(ByVal strMsg As String)
+    Messaggi.Add(strMsg)
+  End Sub
+
+  Public Overrides Sub MsgBoxErr(ByVal strMsg As String)
+    Messaggi.Add(strMsg)
+  End Sub
+
+  Public Overrides Function MsgBoxInfoYesNo_DefNo(ByVal strMsg As String) As DialogResult
+    Messaggi.Add(strMsg)
+    Return If(Risposte.Count > 0, CType(Risposte.Dequeue, DialogResult), DialogResult.No)
+  End Function
+
+  Public Overrides Function MsgBoxInfoYesNo_DefYes(ByVal strMsg As String) As DialogResult
+    Messaggi.Add(strMsg)
+    Return If(Risposte.Count > 0, CType(Risposte.Dequeue, DialogResult), DialogResult.Yes)
+  End Function
+
+  Public Overrides Function InputBoxNew(ByVal strPrompt As String, ByVal strDefault As String) As String
+    Messaggi.Add(strPrompt)
+    Return If(Risposte.Count > 0, CStr(Risposte.Dequeue), "")
+  End Function
+End Class
+
+''' <summary>
+''' Each test gets a fresh database (schema.sql plus data.sql, through a template made once per run),
+''' its own output folder and the program's application and menu.
+''' </summary>
+Public MustInherit Class ProvaBase
+  Implements IDisposable
+
+  Private Shared ReadOnly strServer As String = If(Environment.GetEnvironmentVariable("SYTAVAN_TEST_SERVER"),
+                                                   "Host=localhost;Username=sytavan;Password=sytavan")
+  Private Shared bTemplate As Boolean
+  Protected oApp As TestApp
+  Protected oMenu As CLE__MENU
+  Protected strAscDir As String
+
+  Private Shared Sub Esegui(ByVal strDb As String, ByVal strSql As String)
+    Using conn As New NpgsqlConnection(strServer & ";Database=" & strDb & ";Pooling=false")
+      conn.Open()
+      Using cmd As New NpgsqlCommand(strSql, conn)
+        cmd.ExecuteNonQuery()
+      End Using
+    End Using
+  End Sub
+
+  Public Sub New()
+    Dim strDir As String = AppDomain.CurrentDomain.BaseDirectory
+    If Not bTemplate Then
+      Esegui("postgres", "DROP DATABASE IF EXISTS sytavan_tpl")
+      Esegui("postgres", "CREATE DATABASE sytavan_tpl")
+      Esegui("sytavan_tpl", IO.File.ReadAllText(IO.Path.Combine(strDir, "schema.sql")) & IO.File.ReadAllText(IO.Path.Combine(strDir, "data.sql")))
+      bTemplate = True
+    End If
+    NpgsqlConnection.ClearAllPools()
+    Esegui("postgres", "DROP DATABASE IF EXISTS sytavan_test WITH (FORCE)")
+    Esegui("postgres", "CREATE DATABASE sytavan_test TEMPLATE sytavan_tpl")
+    strAscDir = IO.Path.Combine(IO.Path.GetTempPath, "sytavan_asc_" & Guid.NewGuid.ToString("N"))
+    Environment.SetEnvironmentVariable("SYTAVAN_DATABASE", strServer & ";Database=sytavan_test")
+    Environment.SetEnvironmentVariable("SYTAVAN_DITTA", "DEMO")
+    Environment.SetEnvironmentVariable("SYTAVAN_ASCDIR", strAscDir)
+    oApp = New TestApp
+    oMenu = New CLE__MENU(oApp)
+  End Sub
+
+  ''' <summary>Starts a program as the menu does, but not modal, and lets it load and activate.</summary>
+  Protected Function Avvia(ByVal strForm As String) As Object
+    Dim frm As Form = oMenu.RunChild("SytaVan", strForm, "", oApp.Ditta, "", "BN" & strForm.Substring(3), Nothing, "", False)
+    Attendi()
+    Return frm
+  End Function
+
+  Protected Shared Sub Attendi()
+    For i As Integer = 1 To 5
+      Application.DoEvents()
+      Threading.Thread.Sleep(10)
+    Next
+  End Sub
+
+  ''' <summary>Value of a query on the test database.</summary>
+  Protected Function Valore(ByVal strSql As String, ByVal ParamArray pars() As Object) As Object
+    Dim dtt As DataTable = oMenu.EseguiQuery(strSql, pars)
+    Return If(dtt.Rows.Count = 0, Nothing, dtt.Rows(0)(0))
+  End Function
+
+  Public Sub Dispose() Implements IDisposable.Dispose
+    For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList
+      If TypeOf frm Is FRM__CHIL Then CType(frm, FRM__CHIL).oApp = Nothing
+      frm.Dispose()
+    Next
+    Attendi()
+  End Sub
+End Class
+
+''' <summary>Answers the dialogs a handler opens (modal or not) while the test waits for it.</summary>
+Public Class Dialoghi
+
+  ''' <summary>Runs azione once on the first visible form of type T.</summary>
+  Public Shared Sub Quando(Of T As Form)(ByVal azione As Action(Of T))
+    Dim tmr As New Timer With {.Interval = 20}
+    AddHandler tmr.Tick, Sub()
+                           For Each frm As Form In Application.OpenForms
+                             If TypeOf frm Is T AndAlso frm.Visible Then
+                               tmr.Stop()
+                               tmr.Dispose()
+                               azione(CType(frm, T))
+                               Return
+                             End If
+                           Next
+                         End Sub
+    tmr.Start()
+  End Sub
+End Class
