@@ -89,6 +89,13 @@ Public Module CLNCGDIST
       ctl.Enabled = bDist
     Next
     frm.tlbCancella.Enabled = nStato = EnumStato.Visual
+    If bDist Then
+      ' The slip's codes were written by Nuovo/Apri: their descriptions and records follow them.
+      ValidaCodice(frm, "Banca", "TABBANC")
+      Causale_Validated(frm)
+      ValidaCodice(frm, "Conto", "ANAGRA")
+      ValidaCodice(frm, "ContoSpese", "ANAGRA", frm.oCleDist.dttContoSpese)
+    End If
   End Sub
 
   ''' <summary>
