@@ -224,7 +224,7 @@ Public Module CLNCGDIST
         Return True
       End If
       frm.oApp.MsgBoxErr("Codice " & ed.Text & " inesistente")
-      ed.Text = NTSCStr(ed.OldEditValue)
+      ed.Text = NTSCStr(ed.NTSOldValue)
     Catch ex As Exception
       Errore(ex, frm)
     End Try

@@ -19,14 +19,23 @@ Public Class NTSTextBox
   Protected oMenu As CLE__MENU
   Protected strCaption As String = ""
   Protected bAllowEmpty As Boolean = True
+  Private bComeUtente As Boolean
 
   ''' <summary>Writes the text as if the user had typed it: the field is validated.</summary>
   Public WriteOnly Property NTSTextDB() As String
     Set(ByVal value As String)
+      bComeUtente = True
       Text = value
+      bComeUtente = False
       NTSValida()
     End Set
   End Property
+
+  ''' <summary>Text written by the program (not focused, not through NTSTextDB) is the new old value.</summary>
+  Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
+    If Not Focused AndAlso Not bComeUtente Then NTSOldValue = Text
+    MyBase.OnTextChanged(e)
+  End Sub
 
   ''' <summary>Validates the field (Validating and, when accepted, Validated).</summary>
   Public Sub NTSValida()

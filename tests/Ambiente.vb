@@ -44,6 +44,9 @@ Public MustInherit Class ProvaBase
   Private Shared ReadOnly strServer As String = If(Environment.GetEnvironmentVariable("SYTAVAN_TEST_SERVER"),
                                                    "Host=localhost;Username=sytavan;Password=sytavan")
   Private Shared bTemplate As Boolean
+  ''' <summary>Databases of this test run (one run does not disturb another).</summary>
+  Private Shared ReadOnly strTpl As String = "sytavan_tpl_" & Process.GetCurrentProcess.Id
+  Private Shared ReadOnly strTest As String = "sytavan_test_" & Process.GetCurrentProcess.Id
   Protected oApp As TestApp
   Protected oMenu As CLE__MENU
   Protected strAscDir As String
@@ -60,16 +63,25 @@ Public MustInherit Class ProvaBase
   Public Sub New()
     Dim strDir As String = AppDomain.CurrentDomain.BaseDirectory
     If Not bTemplate Then
-      Esegui("postgres", "DROP DATABASE IF EXISTS sytavan_tpl")
-      Esegui("postgres", "CREATE DATABASE sytavan_tpl")
-      Esegui("sytavan_tpl", IO.File.ReadAllText(IO.Path.Combine(strDir, "schema.sql")) & IO.File.ReadAllText(IO.Path.Combine(strDir, "data.sql")))
+      ' Databases left by earlier runs whose process is gone
+      Using conn As New NpgsqlConnection(strServer & ";Database=postgres;Pooling=false")
+        conn.Open()
+        Dim dtt As New DataTable
+        dtt.Load(New NpgsqlCommand("SELECT datname FROM pg_database WHERE datname ~ '^sytavan_(tpl|test)_[0-9]+$'", conn).ExecuteReader)
+        For Each r As DataRow In dtt.Rows
+          Dim nPid As Integer = CInt(r(0).ToString.Split("_"c)(2))
+          If Not Process.GetProcesses.Any(Function(p) p.Id = nPid) Then Esegui("postgres", "DROP DATABASE IF EXISTS " & r(0).ToString & " WITH (FORCE)")
+        Next
+      End Using
+      Esegui("postgres", "CREATE DATABASE " & strTpl)
+      Esegui(strTpl, IO.File.ReadAllText(IO.Path.Combine(strDir, "schema.sql")) & IO.File.ReadAllText(IO.Path.Combine(strDir, "data.sql")))
       bTemplate = True
     End If
     NpgsqlConnection.ClearAllPools()
-    Esegui("postgres", "DROP DATABASE IF EXISTS sytavan_test WITH (FORCE)")
-    Esegui("postgres", "CREATE DATABASE sytavan_test TEMPLATE sytavan_tpl")
+    Esegui("postgres", "DROP DATABASE IF EXISTS " & strTest & " WITH (FORCE)")
+    Esegui("postgres", "CREATE DATABASE " & strTest & " TEMPLATE " & strTpl)
     strAscDir = IO.Path.Combine(IO.Path.GetTempPath, "sytavan_asc_" & Guid.NewGuid.ToString("N"))
-    Environment.SetEnvironmentVariable("SYTAVAN_DATABASE", strServer & ";Database=sytavan_test")
+    Environment.SetEnvironmentVariable("SYTAVAN_DATABASE", strServer & ";Database=" & strTest)
     Environment.SetEnvironmentVariable("SYTAVAN_DITTA", "DEMO")
     Environment.SetEnvironmentVariable("SYTAVAN_ASCDIR", strAscDir)
     oApp = New TestApp
