@@ -27,7 +27,7 @@ Partial Public Class FRMCGDIST
         Try
             If dsDist Is Nothing Then Return True
             If dsDist.Tables.Count = 0 Then Return True
-            If Not dsDist.Tables("SCADEN").Columns.Contains("backcolor_sc_importoda") Then
+            If Not dsDist.Tables("SCADEN").Columns.Contains("backcolor_sc_abi") Then
                 dsDist.Tables("SCADEN").Columns.Add("backcolor_sc_abi", GetType(Integer))
                 dsDist.Tables("SCADEN").Columns.Add("backcolor_sc_cab", GetType(Integer))
                 dsDist.Tables("SCADEN").Columns.Add("backcolor_sc_banc1", GetType(Integer))

@@ -23,7 +23,7 @@ Partial Public Class FRMCGDIST_F
             If dsDist.Tables.Count = 0 Then Return True
 
 
-            If Not dsDist.Tables("SCADEN").Columns.Contains("backcolor_sc_importoda") Then
+            If Not dsDist.Tables("SCADEN").Columns.Contains("backcolor_sc_abi") Then
 
                 dsDist.Tables("SCADEN").Columns.Add("backcolor_sc_abi", GetType(Integer))
                 dsDist.Tables("SCADEN").Columns.Add("backcolor_sc_cab", GetType(Integer))

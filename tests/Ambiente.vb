@@ -120,12 +120,12 @@ End Class
 ''' <summary>Answers the dialogs a handler opens (modal or not) while the test waits for it.</summary>
 Public Class Dialoghi
 
-  ''' <summary>Runs azione once on the first visible form of type T.</summary>
-  Public Shared Sub Quando(Of T As Form)(ByVal azione As Action(Of T))
+  ''' <summary>Runs azione once on the first visible form of type T (whose title contains strTitolo).</summary>
+  Public Shared Sub Quando(Of T As Form)(ByVal azione As Action(Of T), Optional ByVal strTitolo As String = "")
     Dim tmr As New Timer With {.Interval = 20}
     AddHandler tmr.Tick, Sub()
                            For Each frm As Form In Application.OpenForms
-                             If TypeOf frm Is T AndAlso frm.Visible Then
+                             If TypeOf frm Is T AndAlso frm.Visible AndAlso frm.Text.Contains(strTitolo) Then
                                tmr.Stop()
                                tmr.Dispose()
                                azione(CType(frm, T))
