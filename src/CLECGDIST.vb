@@ -67,6 +67,7 @@ Partial Public Class CLECGDIST
   Public dsDist As DataSet
   Private dttOriginali As DataTable
   Private lIdSpezza As Integer
+  Private bRicalcola As Boolean
 #End Region
 
   Public Sub New(ByVal Menu As CLE__MENU, ByVal Ditta As String)
@@ -151,16 +152,23 @@ Partial Public Class CLECGDIST
     ds.Tables.Add(dttPnnote)
     dttOriginali = dttScaden.Copy
     AddHandler dttScaden.ColumnChanged, AddressOf Scaden_ColumnChanged
+    AddHandler dttScaden.RowChanged, AddressOf Scaden_RowChanged
     dsDist = ds
     Return ds
   End Function
 
+  ''' <summary>A change of selection or amount is told to the form once the row holds it (RowChanged).</summary>
   Private Sub Scaden_ColumnChanged(ByVal sender As Object, ByVal e As DataColumnChangeEventArgs)
-    If bInApri Then Return
     Select Case e.Column.ColumnName
       Case "sc_flsaldato", "sc_importoda", "sc_impvalda"
-        ThrowRemoteEvent("CALCOLATOT|")
+        bRicalcola = Not bInApri
     End Select
+  End Sub
+
+  Private Sub Scaden_RowChanged(ByVal sender As Object, ByVal e As DataRowChangeEventArgs)
+    If Not bRicalcola Then Return
+    bRicalcola = False
+    ThrowRemoteEvent("CALCOLATOT")
   End Sub
 
   ''' <summary>
@@ -320,6 +328,10 @@ Partial Public Class CLECGDIST
     Next
     AggiungiRiga(dttPrinot, "C", lConto, strLatoControp, dTotConto, dTotContoV, strDatvalConto, strDescr, dtDist, nNumdoc)
     AggiungiRiga(dttPrinot, "E", lContoSpese, strLatoControp, dTotContoSpese, dTotContoSpeseV, strDatvalSpese, strDescr, dtDist, nNumdoc)
+    For Each row As DataRow In dsDist.Tables("PNNOTE").Select("", "", DataViewRowState.CurrentRows)
+      row("py_datreg") = dtDatreg
+      row("py_numreg") = lNumreg
+    Next
     oDb.SalvaRegistrazione(dtDatreg, lNumreg, dttScaden, dttPrinot, dsDist.Tables("PNNOTE"))
     For Each row As DataRow In dttScaden.Select("xx_spezza = 'S'")
       row("xx_spezza") = "N"
@@ -376,7 +388,7 @@ Partial Public Class CLECGDIST
       End If
     Next
     bHasChanged = True
-    ThrowRemoteEvent("CALCOLATOT|")
+    ThrowRemoteEvent("CALCOLATOT")
     Return True
   End Function
 
@@ -411,7 +423,7 @@ Partial Public Class CLECGDIST
     Finally
       bInApri = False
     End Try
-    ThrowRemoteEvent("CALCOLATOT|")
+    ThrowRemoteEvent("CALCOLATOT")
     Return True
   End Function
 
@@ -441,7 +453,7 @@ Partial Public Class CLECGDIST
     row.Table.Rows.InsertAt(rowNew, row.Table.Rows.IndexOf(row) + 1)
     bInApri = False
     bHasChanged = True
-    ThrowRemoteEvent("CALCOLATOT|")
+    ThrowRemoteEvent("CALCOLATOT")
     Return True
   End Function
 

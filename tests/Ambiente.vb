@@ -114,6 +114,8 @@ Public MustInherit Class ProvaBase
       frm.Dispose()
     Next
     Attendi()
+    ' An error the program only logged fails the test too.
+    If IO.File.Exists(oApp.ErrorLogFile) Then Throw New Exception("Errori registrati: " & IO.File.ReadAllText(oApp.ErrorLogFile))
   End Sub
 End Class
 
