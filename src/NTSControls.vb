@@ -207,8 +207,19 @@ Public Class NTSGroupBox
   Inherits GroupControl
 End Class
 
+''' <summary>Grid whose columns fit their content once bound, with dates shown without the time.</summary>
 Public Class NTSGrid
   Inherits GridControl
+
+  Public Sub New()
+    AddHandler DataGridView.ColumnAdded, Sub(sender As Object, e As DataGridViewColumnEventArgs) e.Column.AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
+    AddHandler DataGridView.CellFormatting, Sub(sender As Object, e As DataGridViewCellFormattingEventArgs)
+                                              If TypeOf e.Value Is Date Then
+                                                e.Value = CDate(e.Value).ToShortDateString
+                                                e.FormattingApplied = True
+                                              End If
+                                            End Sub
+  End Sub
 End Class
 
 ''' <summary>

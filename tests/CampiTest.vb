@@ -148,6 +148,8 @@ Public Class CampiTest
     Assert.Equal({salmon, -1, salmon, -1}, {dtt.Rows(0)("backcolor_sc_abi"), dtt.Rows(0)("backcolor_sc_cab"), dtt.Rows(0)("backcolor_sc_banc1"), dtt.Rows(0)("backcolor_sc_banc2")})
     Assert.Equal({-1, salmon, -1, salmon}, {dtt.Rows(1)("backcolor_sc_abi"), dtt.Rows(1)("backcolor_sc_cab"), dtt.Rows(1)("backcolor_sc_banc1"), dtt.Rows(1)("backcolor_sc_banc2")})
     Dim dgv As DataGridView = frm.grRighe.DataGridView
+    frm.grRighe.Width = 2500
+    Attendi()
     Using bmp As New Drawing.Bitmap(dgv.Width, dgv.Height)
       dgv.DrawToBitmap(bmp, New Drawing.Rectangle(0, 0, dgv.Width, dgv.Height))
       For Each c In {New With {.Riga = 0, .Col = "sc_abi", .Colore = salmon}, New With {.Riga = 0, .Col = "sc_cab", .Colore = Drawing.Color.White.ToArgb}}

@@ -6,4 +6,5 @@ cd "$(dirname "$0")/.."
 pg_lsclusters -h | grep -q online || pg_ctlcluster 15 main start
 runuser -u postgres -- psql -tAc "SELECT 1 FROM pg_roles WHERE rolname = 'sytavan'" | grep -q 1 ||
   runuser -u postgres -- psql -qc "CREATE ROLE sytavan LOGIN CREATEDB PASSWORD 'sytavan'"
+runuser -u postgres -- psql -qc "GRANT pg_signal_backend TO sytavan"
 xvfb-run -a dotnet test tests "$@"

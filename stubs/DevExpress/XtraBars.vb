@@ -303,7 +303,7 @@ Namespace DevExpress.XtraBars
             If DockControls.Count > 0 Then
                 For Each b In Bars
                     If b.DockStyle <> BarDockStyle.Top Then Continue For
-                    Dim strip As New ToolStrip() With {.Name = b.BarName, .Text = b.Text, .GripStyle = ToolStripGripStyle.Hidden, .Font = If(Form IsNot Nothing, Form.Font, Control.DefaultFont)}
+                    Dim strip As New ToolStrip() With {.Name = b.BarName, .Text = b.Text, .GripStyle = ToolStripGripStyle.Hidden, .Font = If(Form IsNot Nothing, Form.Font, Control.DefaultFont), .LayoutStyle = ToolStripLayoutStyle.Flow}
                     For Each link In b.LinksPersistInfo
                         If link Is Nothing OrElse link.Item Is Nothing Then Continue For
                         If link.BeginGroup Then strip.Items.Add(New ToolStripSeparator())
@@ -317,11 +317,26 @@ Namespace DevExpress.XtraBars
                 ' Added last-first so that, docked to the top, the first bar ends up uppermost.
                 For i = _strips.Count - 1 To 0 Step -1
                     Dim strip = _strips(i)
-                    strip.Dock = If(_strips.Count = 1, DockStyle.Fill, DockStyle.Top)
+                    strip.Dock = DockStyle.Top
                     top.Controls.Add(strip)
                     height += strip.PreferredSize.Height
                 Next
                 top.Height = height
+                ' Items that don't fit flow onto another row: the dock follows the strips' height, and the
+                ' form grows by as much, moving down the controls placed below the bar.
+                AddHandler top.Layout, Sub()
+                                           Dim delta = _strips.Sum(Function(st) st.Height) - top.Height
+                                           If delta = 0 Then Return
+                                           top.Height += delta
+                                           If Form Is Nothing Then Return
+                                           Form.Height += delta
+                                           For Each c As Control In Form.Controls
+                                               If c.Dock <> DockStyle.None OrElse (c.Anchor And AnchorStyles.Top) = 0 Then Continue For
+                                               ' A control anchored to the bottom too has grown with the form.
+                                               Dim h = If((c.Anchor And AnchorStyles.Bottom) <> 0, c.Height - delta, c.Height)
+                                               c.SetBounds(c.Left, c.Top + delta, c.Width, h)
+                                           Next
+                                       End Sub
             End If
 
             Dim f = TryCast(Form, System.Windows.Forms.Form)
