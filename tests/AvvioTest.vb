@@ -21,6 +21,18 @@ Public Class AvvioTest
   End Sub
 
   <Fact>
+  Public Sub RegoleDeiControlliDalleImpostazioni()
+    oMenu.EseguiComando("INSERT INTO settings VALUES ('FRMCGDIST', 'GCTL', '.', 'edDescr.Enabled', '0'), " &
+                        "('FRMCGDIST', 'GCTL', '.', 'lbNumdoc.Visible', '0'), ('FRMCGDIST', 'GCTL', '.', 'edOperat.Default', 'UFFICIO')")
+    Dim frm = Avvia("FRMCGDIST")
+    Assert.False(frm.lbNumdoc.Visible)
+    CicloDistintaTest.Nuovo(frm)
+    Assert.False(frm.edDescr.Enabled)
+    Assert.True(frm.edBanca.Enabled)
+    Assert.Equal("UFFICIO", frm.edOperat.Text)
+  End Sub
+
+  <Fact>
   Public Sub UnaDittaInesistenteChiudeLoSchermo()
     oApp.Ditta = "NESSUNA"
     Dim frm As Form = Avvia("FRMCGDIST")
