@@ -3,7 +3,8 @@
 # first time, creates the database sytavan from src/schema.sql with the demo company of tests/data.sql.
 set -euo pipefail
 cd "$(dirname "$0")"
-pg_lsclusters -h | grep -q online || pg_ctlcluster 15 main start
+read -r pgver pgcluster _ < <(pg_lsclusters -h | head -1)
+pg_lsclusters -h | grep -q online || pg_ctlcluster "$pgver" "$pgcluster" start
 if ! runuser -u postgres -- psql -tAc "SELECT 1 FROM pg_database WHERE datname = 'sytavan'" | grep -q 1; then
   runuser -u postgres -- psql -tAc "SELECT 1 FROM pg_roles WHERE rolname = 'sytavan'" | grep -q 1 ||
     runuser -u postgres -- psql -qc "CREATE ROLE sytavan LOGIN CREATEDB PASSWORD 'sytavan'"

@@ -157,14 +157,15 @@ Public Class CLDBO__DISTINTE
     Next
   End Sub
 
-  ''' <summary>Copies the slip's bills into ttscaden2 under the instance id.</summary>
-  Public Sub RiempiTTScaden2(ByVal nInstId As Integer, ByVal rows As IEnumerable(Of DataRow))
+  ''' <summary>Copies the slip's bills into ttscaden2 under the instance id; without bRiferimentiFatture no invoice date and number.</summary>
+  Public Sub RiempiTTScaden2(ByVal nInstId As Integer, ByVal rows As IEnumerable(Of DataRow), ByVal bRiferimentiFatture As Boolean)
     Dim dtt As DataTable = oMenu.EseguiQuery("SELECT * FROM ttscaden2 WHERE false")
     For Each row As DataRow In rows
       Dim r As DataRow = dtt.NewRow
       For Each c As DataColumn In dtt.Columns
         If row.Table.Columns.Contains(c.ColumnName) Then r(c) = row(c.ColumnName)
       Next
+      If Not bRiferimentiFatture Then r("sc_datdoc") = DBNull.Value : r("sc_numdoc") = DBNull.Value
       r("codditt") = strDitta
       r("instid") = nInstId
       dtt.Rows.Add(r)

@@ -464,7 +464,7 @@ Partial Public Class CLECGDIST
       Messaggio("Nessuna scadenza selezionata nella distinta")
       Return False
     End If
-    oDb.RiempiTTScaden2(nInstId, righe)
+    oDb.RiempiTTScaden2(nInstId, righe, bStampaRiferimentiFatture)
     Return True
   End Function
 

@@ -159,6 +159,7 @@ Public Class BarraStrumentiTest
     Dim frmAnteprima As Form = Aperta("frmAnteprima")
     Assert.Contains("Rossi Mario S.p.A.", frmAnteprima.Controls(0).Text)
     Assert.Contains("DESBANC: Banca Demo", frmAnteprima.Controls(0).Text)
+    Assert.Contains("01/10/2026", frmAnteprima.Controls(0).Text)
     Assert.Equal(0L, Valore("SELECT COUNT(*) FROM prinot"))
     frmAnteprima.Close()
     frm.edConto.NTSTextDB = "5000"
@@ -176,6 +177,7 @@ Public Class BarraStrumentiTest
   <InlineData("FRMCGDIST")>
   <InlineData("FRMCGDIST_F")>
   Public Sub StampaEffettiSoloPerRibaAttive(ByVal strForm As String)
+    oMenu.EseguiComando("INSERT INTO settings VALUES ('BSCGDIST', 'OPZIONI', '.', 'StampaRiferimentiFatture', '0')")
     Dim frm = Avvia(strForm)
     CicloDistintaTest.NuovaQuadrata(frm, 5, "D")
     frm.tlbStampaEffetti.PerformClick()
@@ -189,6 +191,7 @@ Public Class BarraStrumentiTest
     Assert.Contains("TIPODIST: RIBA", strTesto)
     Assert.Contains("DATDIST: " & Today.ToShortDateString, strTesto)
     Assert.Contains("Righe: 2", strTesto)
+    Assert.DoesNotContain("01/10/2026", strTesto)
     Assert.Equal(0L, Valore("SELECT COUNT(*) FROM ttscaden2"))
     Assert.Equal(3L, Valore("SELECT COUNT(*) FROM prinot"))
   End Sub
