@@ -59,7 +59,7 @@ Public Class NTSTextBox
     Dim strErr As String = If(oMenu Is Nothing, "", NTSErrore())
     If strErr <> "" Then
       oMenu.App.MsgBoxErr(strErr)
-      Text = NTSCStr(OldEditValue)
+      Text = NTSCStr(NTSOldValue)
     End If
     MyBase.OnValidating(e)
   End Sub
