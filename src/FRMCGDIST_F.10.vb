@@ -2,7 +2,8 @@ Partial Public Class FRMCGDIST_F
   Inherits FRM__CHIL
 
   ''' <summary>
-  ''' Creates the controls and the slip entity. Called by RunChild before the screen is shown.
+  ''' Creates the controls and the slip entity, whose events reach GestisciEventiEntity. Called by
+  ''' RunChild before the screen is shown.
   ''' </summary>
   Public Overloads Function Init(ByRef Menu As CLE__MENU, ByRef Param As CLE__CLDP, Optional ByVal Ditta As String = "", Optional ByRef SharedControls As CLE__EVNT = Nothing) As Boolean
     oMenu = Menu
@@ -13,8 +14,18 @@ Partial Public Class FRMCGDIST_F
     Me.InitializeComponent()
     Me.MinimumSize = Me.Size
     oCleDist = New CLECGDIST(oMenu, DittaCorrente)
+    AddHandler oCleDist.RemoteEvent, AddressOf ThrowRemoteEvent
     Return True
   End Function
+
+  ''' <summary>The entity's "CALCOLATOT", as on FRMCGDIST: totals recomputed, slip changed.</summary>
+  Public Overrides Sub GestisciEventiEntity(ByVal sender As Object, ByRef e As NTSEventArgs)
+    MyBase.GestisciEventiEntity(sender, e)
+    If e.TipoEvento.Split("|"c).Any(Function(s) s.StartsWith("CALCOLATOT")) Then
+      Calcolatotali()
+      oCleDist.bHasChanged = True
+    End If
+  End Sub
 
   Public Overloads Sub InitControls()
     CLNCGDIST.InitControls(Me)

@@ -8,6 +8,12 @@ Public Class FRMCGPNN1
     ''' </summary>
     Public bOk As Boolean
 
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Public Sub New()
+        ' Only the base constructor: the controls are created by Init.
+        MyBase.New()
+    End Sub
+
 
     Public Overloads Function Init(ByRef Menu As CLE__MENU, ByRef Param As CLE__CLDP, Optional ByVal Ditta As String = "", Optional ByRef SharedControls As CLE__EVNT = Nothing) As Boolean
 

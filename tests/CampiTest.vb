@@ -59,36 +59,36 @@ Public Class CampiTest
     Assert.True(frm.edCausale.Visible)
   End Sub
 
+  ''' <summary>The notes dialog as the user sees it: its lines get strRighe ("" leaves a line as it is), strTasto is clicked; returns the lines it showed.</summary>
+  Private Shared Function Note(ByVal d As FRMCGPNN1, ByVal strTasto As String, ByVal ParamArray strRighe() As String) As String
+    Dim strLette As String = ""
+    For i As Integer = 1 To 8
+      Dim ed As Control = Assert.Single(d.Controls.Find("edDescr" & i, True))
+      strLette &= ed.Text & "|"
+      If i <= strRighe.Length AndAlso strRighe(i - 1) <> "" Then ed.Text = strRighe(i - 1)
+    Next
+    CType(Assert.Single(d.Controls.Find(strTasto, True)), Button).PerformClick()
+    Return strLette
+  End Function
+
   <Theory>
   <InlineData("FRMCGDIST")>
   <InlineData("FRMCGDIST_F")>
   Public Sub NoteDellaRegistrazione(ByVal strForm As String)
     Dim frm = Avvia(strForm)
     CicloDistintaTest.NuovaQuadrata(frm)
-    Dialoghi.Quando(Of FRMCGPNN1)(Sub(d)
-                                    d.edDescr1.Text = "Da non scrivere"
-                                    d.cmdAnnulla.PerformClick()
-                                  End Sub)
+    Dialoghi.Quando(Of FRMCGPNN1)(Sub(d) Note(d, "cmdAnnulla", "Da non scrivere"))
     frm.cmdDescr.PerformClick()
     Assert.Equal(0, frm.dsDist.Tables("PNNOTE").Rows.Count)
-    Dialoghi.Quando(Of FRMCGPNN1)(Sub(d)
-                                    d.edDescr1.Text = "Prima nota"
-                                    d.edDescr8.Text = "Ultima nota"
-                                    d.cmdOk.PerformClick()
-                                  End Sub)
+    Dialoghi.Quando(Of FRMCGPNN1)(Sub(d) Note(d, "cmdOk", "Nota uno", "", "Nota tre"))
     frm.cmdDescr.PerformClick()
     frm.tlbSalva.PerformClick()
-    Assert.Equal("Prima nota|Ultima nota", Valore("SELECT py_note_1 || '|' || py_note_8 FROM pnnote"))
+    Assert.Equal("Nota uno||Nota tre", Valore("SELECT py_note_1 || '|' || py_note_2 || '|' || py_note_3 FROM pnnote"))
     frm.tlbApri.PerformClick()
-    Dim strLetta As String = ""
-    Dialoghi.Quando(Of FRMCGPNN1)(Sub(d)
-                                    strLetta = d.edDescr1.Text
-                                    d.edDescr1.Text = ""
-                                    d.edDescr8.Text = " "
-                                    d.cmdOk.PerformClick()
-                                  End Sub)
+    Dim strLette As String = ""
+    Dialoghi.Quando(Of FRMCGPNN1)(Sub(d) strLette = Note(d, "cmdOk", " ", "", " "))
     frm.cmdDescr.PerformClick()
-    Assert.Equal("Prima nota", strLetta)
+    Assert.Equal("Nota uno||Nota tre||||||", strLette)
     frm.tlbSalva.PerformClick()
     Assert.Equal(0L, Valore("SELECT COUNT(*) FROM pnnote"))
     Assert.Empty(oApp.Messaggi)
@@ -119,15 +119,19 @@ Public Class CampiTest
     Assert.False(Application.OpenForms.Cast(Of Form).Any(Function(f) TypeOf f Is FRMCXPRIA))
   End Sub
 
-  <Fact>
-  Public Sub DeselezionaTuttiEdEventiDellEntity()
-    Dim frm = Avvia("FRMCGDIST")
-    CicloDistintaTest.Nuovo(frm)
+  <Theory>
+  <InlineData("FRMCGDIST")>
+  <InlineData("FRMCGDIST_F")>
+  Public Sub EventiDellEntityEDeselezionaTutti(ByVal strForm As String)
+    Dim frm = Avvia(strForm)
+    CicloDistintaTest.NuovaQuadrata(frm)
+    frm.grvRighe.SetRowCellValue(1, "sc_flsaldato", "N")
+    Assert.Equal({1000D, -500D}, {NTSCDec(frm.edTotale.Text), NTSCDec(frm.edDiffDa.Text)})
+    frm.tlbRipristina.PerformClick()
+    Assert.Equal({"Confermi l'abbandono?"}, oApp.Messaggi)
+    If strForm <> "FRMCGDIST" Then Return
     frm.cmdDeselectAll.PerformClick()
     Assert.Equal(0D, NTSCDec(frm.edTotale.Text))
-    frm.grvRighe.SetRowCellValue(1, "sc_flsaldato", "S")
-    Assert.Equal(500D, NTSCDec(frm.edTotale.Text))
-    Assert.True(frm.oCleDist.bHasChanged)
   End Sub
 
   <Theory>
