@@ -210,7 +210,8 @@ Public Module CLNCGDIST
 
   ''' <summary>
   ''' Looks the code up in its table: the description goes to the label (and the record to dtt);
-  ''' 0 clears them; an unknown code gives a message and the field gets its old value back.
+  ''' 0 clears them; an unknown code gives a message and the field gets its old value back, with
+  ''' the old value's description and record.
   ''' </summary>
   Public Function ValidaCodice(ByVal frm As Object, ByVal strCampo As String, ByVal strTabella As String,
                                Optional ByVal dtt As DataTable = Nothing) As Boolean
@@ -218,13 +219,15 @@ Public Module CLNCGDIST
     Dim lb As NTSLabel = Membro(frm, "lb" & strCampo)
     Dim strDescr As String = ""
     Try
-      If NTSCInt(ed.Text) = 0 OrElse frm.oMenu.ValCodiceDb(ed.Text, frm.DittaCorrente, strTabella, "N", strDescr, dtt) Then
-        If NTSCInt(ed.Text) = 0 AndAlso dtt IsNot Nothing Then dtt.Clear()
-        lb.Text = strDescr
-        Return True
+      Dim bValido As Boolean = NTSCInt(ed.Text) = 0 OrElse frm.oMenu.ValCodiceDb(ed.Text, frm.DittaCorrente, strTabella, "N", strDescr, dtt)
+      If Not bValido Then
+        frm.oApp.MsgBoxErr("Codice " & ed.Text & " inesistente")
+        ed.Text = NTSCStr(ed.NTSOldValue)
+        frm.oMenu.ValCodiceDb(ed.Text, frm.DittaCorrente, strTabella, "N", strDescr, dtt)
       End If
-      frm.oApp.MsgBoxErr("Codice " & ed.Text & " inesistente")
-      ed.Text = NTSCStr(ed.NTSOldValue)
+      If NTSCInt(ed.Text) = 0 AndAlso dtt IsNot Nothing Then dtt.Clear()
+      lb.Text = strDescr
+      Return bValido
     Catch ex As Exception
       Errore(ex, frm)
     End Try

@@ -170,6 +170,7 @@ Public Class CampiTest
   <InlineData("FRMCGDIST", "edCausale", "20", "lbCausale", "Distinta pagamenti")>
   <InlineData("FRMCGDIST", "edConto", "1000", "lbConto", "Rossi Mario S.p.A.")>
   <InlineData("FRMCGDIST_F", "edContoSpese", "5100", "lbContoSpese", "Spese bancarie")>
+  <InlineData("FRMCGDIST", "edContoSpese", "5100", "lbContoSpese", "Spese bancarie")>
   Public Sub CodiceNotoEInesistente(ByVal strForm As String, ByVal strCampo As String, ByVal strCodice As String, ByVal strLabel As String, ByVal strDescr As String)
     Dim frm = Avvia(strForm)
     CicloDistintaTest.Nuovo(frm)
@@ -177,6 +178,7 @@ Public Class CampiTest
     Digita(ed, strCodice)
     Assert.Equal(strDescr, CallByName(frm, strLabel, CallType.Get).Text)
     Digita(ed, "777")
+    frm.cmdCa.PerformClick()
     Assert.Equal({"Codice 777 inesistente"}, oApp.Messaggi)
     Assert.Equal(strCodice, ed.Text)
     Assert.Equal(strDescr, CallByName(frm, strLabel, CallType.Get).Text)
