@@ -243,21 +243,43 @@ Public Module CLNCGDIST
     Calcolatotali(frm)
   End Sub
 
+  ''' <summary>
+  ''' A slip number must be above 0 and not used by another slip of the same type and year: False
+  ''' with a message otherwise.
+  ''' </summary>
+  Private Function DistintaLibera(ByVal frm As Object, ByVal nAnno As Integer, ByVal lNum As Integer) As Boolean
+    Dim oCle As CLECGDIST = frm.oCleDist
+    Dim strDatregDist As String = ""
+    Dim nNumregDist As Integer
+    If lNum <= 0 OrElse (oCle.GetDatregNumregDaDist(oCle.strDistTipo, nAnno, lNum, strDatregDist, nNumregDist) AndAlso
+                         Not (nNumregDist = oCle.lNumreg AndAlso strDatregDist = oCle.strDatreg)) Then
+      Return Rifiuta(frm, "Numero distinta " & lNum & " non valido o già utilizzato")
+    End If
+    Return True
+  End Function
+
+  ''' <summary>A new slip year keeps the number's rule; refused, the old year comes back.</summary>
   Public Sub DistAnno_Validated(ByVal frm As Object)
-    frm.oCleDist.nDistAnno = NTSCInt(frm.edDistAnno.Text)
+    Try
+      Dim oCle As CLECGDIST = frm.oCleDist
+      Dim nAnno As Integer = NTSCInt(frm.edDistAnno.Text)
+      If nAnno = oCle.nDistAnno Then Return
+      If DistintaLibera(frm, nAnno, NTSCInt(frm.edDistNum.Text)) Then
+        oCle.nDistAnno = nAnno
+      Else
+        frm.edDistAnno.Text = oCle.nDistAnno.ToString
+      End If
+    Catch ex As Exception
+      Errore(ex, frm)
+    End Try
   End Sub
 
-  ''' <summary>A slip number must be above 0 and not used by another slip of the same type and year.</summary>
   Public Sub DistNum_Validated(ByVal frm As Object)
     Try
       Dim oCle As CLECGDIST = frm.oCleDist
       Dim lNum As Integer = NTSCInt(frm.edDistNum.Text)
       If lNum = frm.lMemnumpro Then Return
-      Dim strDatregDist As String = ""
-      Dim nNumregDist As Integer
-      If lNum <= 0 OrElse (oCle.GetDatregNumregDaDist(oCle.strDistTipo, NTSCInt(frm.edDistAnno.Text), lNum, strDatregDist, nNumregDist) AndAlso
-                           Not (nNumregDist = oCle.lNumreg AndAlso strDatregDist = oCle.strDatreg)) Then
-        frm.oApp.MsgBoxErr("Numero distinta " & lNum & " non valido o già utilizzato")
+      If Not DistintaLibera(frm, NTSCInt(frm.edDistAnno.Text), lNum) Then
         frm.edDistNum.Text = frm.lMemnumpro.ToString
         Return
       End If

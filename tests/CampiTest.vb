@@ -226,5 +226,9 @@ Public Class CampiTest
     Digita(frm.edDistAnno, "2025")
     Digita(frm.edDistNum, "1")
     Assert.Equal({2025, 1}, {frm.oCleDist.nDistAnno, frm.oCleDist.lDistNum})
+    oApp.Messaggi.Clear()
+    Digita(frm.edDistAnno, DateTime.Now.Year.ToString)
+    Assert.Equal({"Numero distinta 1 non valido o già utilizzato"}, oApp.Messaggi)
+    Assert.Equal({"2025", "2025"}, {frm.edDistAnno.Text, frm.oCleDist.nDistAnno.ToString})
   End Sub
 End Class
