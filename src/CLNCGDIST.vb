@@ -13,7 +13,7 @@ Public Module CLNCGDIST
   Private ReadOnly strCampiChiave() As String = {"edDatreg", "edNumreg", "cbEscomp", "edEsaltro", "tlbNuovo", "tlbApri", "tlbApriDaDist"}
   ''' <summary>Toolbar and Strumenti items that need a slip on screen (tlbCancella needs a saved one).</summary>
   Private ReadOnly strVociDist() As String = {"tlbSalva", "tlbRipristina", "tlbRecordNuovo", "tlbRecordSalva", "tlbRecordRipristina",
-    "tlbRecordDividi", "tlbIntegr", "tlbStampa", "tlbStampaVideo", "tlbStampaVideoNoSave", "tlbStampaEffetti", "tlbGenBonif",
+    "tlbRecordDividi", "tlbStampa", "tlbStampaVideo", "tlbStampaVideoNoSave", "tlbStampaEffetti", "tlbGenBonif",
     "tlbGenMav", "tlbGenRid", "tlbChiudiRegSaldo"}
   Private ReadOnly strCampiCalcolati() As String = {"edTotale", "edTotaleV", "edDiffDa", "edDiffDaV", "edValuta"}
 

@@ -136,13 +136,20 @@ Public Class BarraStrumentiTest
   <Theory>
   <InlineData("FRMCGDIST")>
   <InlineData("FRMCGDIST_F")>
-  Public Sub IntegrativaSalvataConLaRegistrazione(ByVal strForm As String)
+  Public Sub IntegrativaSalvataEScelta(ByVal strForm As String)
     Dim frm = Avvia(strForm)
     CicloDistintaTest.NuovaQuadrata(frm)
     frm.tlbIntegr.PerformClick()
     frm.tlbSalva.PerformClick()
     Assert.Equal(3L, Valore("SELECT COUNT(*) FROM prinot WHERE pn_flint = 'S'"))
-    frm.tlbApri.PerformClick()
+    Dim strNumreg As String = frm.edNumreg.Text
+    frm.edNumreg.Text = "0"
+    frm.edNumreg.Focus()
+    frm.tlbIntegr.PerformClick()
+    RispostaZoom("ZOOMANAGRA", "1000", Sub() RispostaZoom("ZOOMPARTITARI", strNumreg))
+    frm.tlbZoom.PerformClick()
+    Assert.Equal(strNumreg, frm.edNumreg.Text)
+    Assert.True(frm.grRighe.Visible)
     Assert.True(frm.tlbIntegr.Down)
   End Sub
 
