@@ -31,7 +31,7 @@ Partial Public Class CLECGDIST
   ''' <summary>
   ''' CBI flow of the slip. A RIBA collection slip gives the RIBA flow (header IB; per item records
   ''' 14, 20, 30, 40, 50, 51, 70); a payment slip the transfer flow (header PC; per item records 10,
-  ''' 16, 17, 20, 30, 40, 50, 70), where strDataVal (a date or "") is the execution date.
+  ''' 16, 17, 20, 30, 40, 50, 70), executed on strDataVal, else on the slip's date.
   ''' </summary>
   Public Function GenAbiBonifRiba(ByVal strOperat As String, ByVal strDatDist As String, ByVal strDataVal As String, ByRef strFile As String) As Boolean
     Dim bRiba As Boolean = strDistTipo = "2" AndAlso strTipoScadenze = "A"
@@ -41,7 +41,8 @@ Partial Public Class CLECGDIST
     Dim rowBanca As DataRow = Nothing
     Dim righe() As DataRow = Nothing
     If Not Prepara(True, rowBanca, righe) Then Return False
-    Dim disp As List(Of Disposizione) = Disposizioni(righe, False)
+    ' bRaggruppaBonificiForn: one transfer per supplier (and IBAN) for all its items, as in GenBonifEst.
+    Dim disp As List(Of Disposizione) = Disposizioni(righe, Not bRiba AndAlso bRaggruppaBonificiForn)
     For Each d As Disposizione In disp
       If bRiba AndAlso (d.Abi = 0 OrElse d.Cab = 0) Then Return Rifiuta(Riferimento(d) & ": mancano ABI e CAB della banca d'appoggio")
       If Not bRiba AndAlso d.Iban = "" Then Return Rifiuta(Riferimento(d) & ": manca l'IBAN del beneficiario")
@@ -53,7 +54,7 @@ Partial Public Class CLECGDIST
     For Each d As Disposizione In disp
       n += 1
       If bRiba Then
-        recs.Add(Record14(n, d, "30000", rowBanca, True, False))
+        recs.Add(Record14(n, d, "30000", rowBanca, True, False, ""))
         recs.AddRange(RecordDescrittivi(n, d))
         recs.Add(Record51(n))
       Else
@@ -62,7 +63,8 @@ Partial Public Class CLECGDIST
         ' Record 10 (transfer): 17-22 execution date, 23-28 beneficiary's value date, 29-33 reason
         ' 48000, 34-46 amount in cents, 47 sign, 48-69 ordering bank and account, 70-91 beneficiary's
         ' bank and account, 92-96 SIA, 97 code type (5 supplier), 98-113 beneficiary's code, 120 currency.
-        recs.Add(Record("10", Num(n, 7), Space(6), DataCbi(strDataVal), DataCbi(oDataValBenef), "48000", Num(Centesimi(d.Importo), 13), "+",
+        recs.Add(Record("10", Num(n, 7), Space(6), DataCbi(If(IsDate(strDataVal), strDataVal, strDatDist)), DataCbi(oDataValBenef), "48000",
+                        Num(Centesimi(d.Importo), 13), "+",
                         BancaCbi(rowBanca), Num(d.Abi, 5), Num(d.Cab, 5), ContoCbi(d.NumCc), Alfa(Azienda("tb_azsia"), 5), "5",
                         Alfa(d.Riga("sc_conto"), 16), Space(6), "E"))
         ' Records 16 and 17: IBAN of the ordering party and of the beneficiary (11-44).
@@ -146,7 +148,7 @@ Partial Public Class CLECGDIST
 
   ''' <summary>
   ''' CBI MAV flow of a collection slip (header IM; per item records 14, 20, 30, 40, 50, 51, 70): the
-  ''' debtor pays at any bank, so the items need no bank coordinates.
+  ''' debtor pays at any bank, so the items need no bank coordinates. strDataVal (a date or "") is the value date.
   ''' </summary>
   Public Function GenMav(ByVal strOperat As String, ByVal strDatDist As String, ByVal strDataVal As String, ByRef strFile As String) As Boolean
     ' bGestMav: the MAV flow is handled; without it no MAV file is made.
@@ -161,7 +163,7 @@ Partial Public Class CLECGDIST
     Dim n As Integer = 0
     For Each d As Disposizione In disp
       n += 1
-      recs.Add(Record14(n, d, "07000", rowBanca, False, False))
+      recs.Add(Record14(n, d, "07000", rowBanca, False, False, strDataVal))
       recs.AddRange(RecordDescrittivi(n, d))
       recs.Add(Record51(n))
       recs.Add(Record("70", Num(n, 7), Space(110)))
@@ -193,7 +195,9 @@ Partial Public Class CLECGDIST
       If bSepa AndAlso (NTSCStr(d.Riga("sc_idmandrid")).Trim = "" OrElse Not IsDate(d.Riga("sc_dtmandrid"))) Then
         Return Rifiuta(Riferimento(d) & ": mancano codice e data del mandato SEPA")
       End If
-      If Not bSepa AndAlso (d.Abi = 0 OrElse d.Cab = 0) Then Return Rifiuta(Riferimento(d) & ": mancano ABI e CAB della banca del debitore")
+      If Not bSepa AndAlso (d.Abi = 0 OrElse d.Cab = 0 OrElse d.NumCc = "") Then
+        Return Rifiuta(Riferimento(d) & ": mancano ABI, CAB e numero di conto del debitore")
+      End If
     Next
     If Not ImportiPositivi(disp) Then Return False
 
@@ -202,7 +206,7 @@ Partial Public Class CLECGDIST
       Dim n As Integer = 0
       For Each d As Disposizione In disp
         n += 1
-        recs.Add(Record14(n, d, "50000", rowBanca, True, True))
+        recs.Add(Record14(n, d, "50000", rowBanca, True, True, ""))
         recs.AddRange(RecordDescrittivi(n, d))
         recs.Add(Record("70", Num(n, 7), Space(110)))
       Next
@@ -415,9 +419,9 @@ Partial Public Class CLECGDIST
     Return If(Azienda("tb_azcodfis") = "", Azienda("tb_azpariva"), Azienda("tb_azcodfis"))
   End Function
 
-  ''' <summary>Full name of the file strTipo_year_number, in strPathFileAbi.</summary>
+  ''' <summary>Full name of the file strTipo_slip type_year_number (numbers are counted per slip type), in strPathFileAbi.</summary>
   Private Function NomeFile(ByVal strTipo As String, ByVal strExt As String) As String
-    Dim s As String = strTipo & "_" & nDistAnno & "_" & lDistNum.ToString("000000") & strExt
+    Dim s As String = strTipo & "_" & strDistTipo & "_" & nDistAnno & "_" & lDistNum.ToString("000000") & strExt
     ' bPrefissaFileAbiConDitta: the file name starts with the company code.
     If bPrefissaFileAbiConDitta Then s = strDitta & "_" & s
     For Each c As Char In IO.Path.GetInvalidFileNameChars
@@ -471,13 +475,15 @@ Partial Public Class CLECGDIST
   End Function
 
   ''' <summary>
-  ''' Record 14 (collection order): 23-28 due date, 29-33 reason, 34-46 amount in cents, 47 sign,
-  ''' 48-69 creditor's bank and account, 70-79 debtor's bank (bDomiciliataria), 80-91 debtor's account
-  ''' (bContoDebitore), 92-96 SIA, 97 code type (4 customer), 98-113 debtor's code, 120 currency.
+  ''' Record 14 (collection order): 17-22 value date (strDataVal, blanks when not a date), 23-28 due
+  ''' date, 29-33 reason, 34-46 amount in cents, 47 sign, 48-69 creditor's bank and account, 70-79
+  ''' debtor's bank (bDomiciliataria), 80-91 debtor's account (bContoDebitore), 92-96 SIA, 97 code
+  ''' type (4 customer), 98-113 debtor's code, 120 currency.
   ''' </summary>
   Private Function Record14(ByVal n As Integer, ByVal d As Disposizione, ByVal strCausale As String, ByVal rowBanca As DataRow,
-                            ByVal bDomiciliataria As Boolean, ByVal bContoDebitore As Boolean) As String
-    Return Record("14", Num(n, 7), Space(12), DataCbi(d.Riga("sc_datsca")), strCausale, Num(Centesimi(d.Importo), 13), "-", BancaCbi(rowBanca),
+                            ByVal bDomiciliataria As Boolean, ByVal bContoDebitore As Boolean, ByVal strDataVal As String) As String
+    Return Record("14", Num(n, 7), Space(6), DataCbi(strDataVal), DataCbi(d.Riga("sc_datsca")), strCausale, Num(Centesimi(d.Importo), 13), "-",
+                  BancaCbi(rowBanca),
                   Num(If(bDomiciliataria, d.Abi, 0), 5), Num(If(bDomiciliataria, d.Cab, 0), 5), If(bContoDebitore, ContoCbi(d.NumCc), Space(12)),
                   Alfa(Azienda("tb_azsia"), 5), "4", Alfa(d.Riga("sc_conto"), 16), Space(6), "E")
   End Function

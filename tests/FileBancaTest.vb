@@ -81,7 +81,7 @@ Public Class FileBancaTest
     Opzione("OPZIONI", ".", "RiferimFattureInCG")
     Dim frm = Distinta(2, "A")
     frm.cmdGenAbi.PerformClick()
-    Dim recs() As String = Records(FileCreato("RIBA_2026_000001.txt"), "IB", {"14", "20", "30", "40", "50", "51", "70"}, 2)
+    Dim recs() As String = Records(FileCreato("RIBA_2_2026_000001.txt"), "IB", {"14", "20", "30", "40", "50", "51", "70"}, 2)
     Assert.Equal("A1B2C" & "03069" & strOggi & "IB22026000001", Campo(recs(0), 4, 32))
     Assert.Equal("E", Campo(recs(0), 114, 114))
     ' Customer 1000: 1000.00 due 31/12/2026, at ABI 3069 CAB 1601; then customer 1001, 500.00 at 1030/1000.
@@ -108,7 +108,7 @@ Public Class FileBancaTest
     Dim frm = Distinta(5, "D")
     oApp.Risposte.Enqueue("18/12/2026")
     frm.cmdGenAbi.PerformClick()
-    Dim recs() As String = Records(FileCreato("BONIF_2026_000001.txt"), "PC", {"10", "16", "17", "20", "30", "40", "50", "70"}, 2)
+    Dim recs() As String = Records(FileCreato("BONIF_5_2026_000001.txt"), "PC", {"10", "16", "17", "20", "30", "40", "50", "70"}, 2)
     Assert.Equal("A1B2C" & "03069" & strOggi, Campo(recs(0), 4, 19))
     ' Supplier 2000: 300.00 due 30/11/2026 to IBAN IT02A0301503200000003517230; executed on the date asked.
     Assert.Equal("181226" & "301126" & "48000" & "0000000030000" & "+" & BANCA1 & "03015" & "03200" & "000003517230",
@@ -123,14 +123,14 @@ Public Class FileBancaTest
   End Sub
 
   <Fact>
-  Public Sub BonificiSepaRaggruppatiPerFornitore()
+  Public Sub BonificiSepaECbiRaggruppatiPerFornitore()
     Opzione("BSCGDIST", "OPZIONI", "RaggruppaBonificiForn")
     oMenu.EseguiComando("INSERT INTO scaden (codditt, sc_datsca, sc_conto, sc_numpar, sc_importoda, sc_tippaga, sc_darave, sc_descr, " &
                         "sc_iban, sc_swift) VALUES ('DEMO', @p0, 2000, 203, 50.25, 5, 'D', 'Fatt. fornitore 203', @p1, 'BCITITMM')",
                         New Date(2026, 11, 30), "IT02A0301503200000003517230")
     Dim frm = Distinta(5, "D")
     frm.tlbGenBonif.PerformClick()
-    Dim doc As XElement = XDocument.Load(FileCreato("SCT_2026_000001.xml")).Root
+    Dim doc As XElement = XDocument.Load(FileCreato("SCT_5_2026_000001.xml")).Root
     Assert.Equal("urn:iso:std:iso:20022:tech:xsd:pain.001.001.03", doc.Name.NamespaceName)
     Dim ini As XElement = doc.Elements.Single
     Assert.Equal("2", Xml(ini, "GrpHdr/NbOfTxs"))
@@ -154,21 +154,33 @@ Public Class FileBancaTest
     Assert.Equal("Neri Trasporti S.n.c.", Xml(txs(1), "Cdtr/Nm"))
     Assert.Equal("IT40S0542811101000000123456", Xml(txs(1), "CdtrAcct/Id/IBAN"))
     Assert.Equal("BPMOIT22", Xml(txs(1), "CdtrAgt/FinInstnId/BIC"))
+    ' The CBI flow groups them too and, with no date asked, is executed on the slip's date (today).
+    frm.cmdGenAbi.PerformClick()
+    Dim recs() As String = Records(FileCreato("BONIF_5_2026_000001.txt"), "PC", {"10", "16", "17", "20", "30", "40", "50", "70"}, 2)
+    Assert.Equal(strOggi & Space(6) & "48000" & "0000000035025", Campo(recs(1), 17, 46))
+    Assert.Equal("0000000020000", Campo(recs(9), 34, 46))
   End Sub
 
   <Fact>
-  Public Sub Mav()
+  Public Sub MavConDataValutaDiDistinteDiTipiDiversi()
     Opzione("OPZIONI", ".", "GestMAV")
+    Opzione("BSCGDIST", "OPZIONI", "UsaDataValBon")
     InserisciIncassi()
     Dim frm = Distinta(3, "A")
+    oApp.Risposte.Enqueue("20/01/2027")
     frm.tlbGenMav.PerformClick()
-    Dim recs() As String = Records(FileCreato("MAV_2026_000001.txt"), "IM", {"14", "20", "30", "40", "50", "51", "70"}, 2)
+    Dim recs() As String = Records(FileCreato("MAV_3_2026_000001.txt"), "IM", {"14", "20", "30", "40", "50", "51", "70"}, 2)
     Assert.Equal("A1B2C" & "03069" & strOggi, Campo(recs(0), 4, 19))
+    Assert.Equal(Space(6) & "200127", Campo(recs(1), 11, 22))
     Assert.Equal("150127" & "07000" & "0000000025050" & "-" & BANCA1 & "0000000000" & Space(12) & "A1B2C" & "4" & "1000".PadRight(16),
                  Campo(recs(1), 23, 113))
     Assert.Equal("RATA 1", Campo(recs(5), 11, 50).Trim)
     Assert.Equal("0000000050000", Campo(recs(8), 34, 46))
     Assert.Equal("0000002" & "000000000075050" & "000000000000000" & "0000016", Campo(recs(15), 46, 89))
+    ' The RIBA slip 2026/1 has its own file; the one above stays.
+    Distinta(2, "A").tlbGenMav.PerformClick()
+    Assert.Equal("IM22026000001", Campo(Records(FileCreato("MAV_2_2026_000001.txt"), "IM", {"14", "20", "30", "40", "50", "51", "70"}, 2)(0), 20, 32))
+    Assert.Equal(recs, IO.File.ReadAllLines(IO.Path.Combine(strAscDir, "MAV_3_2026_000001.txt")))
   End Sub
 
   <Fact>
@@ -178,7 +190,7 @@ Public Class FileBancaTest
     Dim frm = Distinta(3, "A")
     oApp.Risposte.Enqueue(DialogResult.No)
     frm.tlbGenRid.PerformClick()
-    Dim recs() As String = Records(FileCreato("RID_2026_000001.txt"), "IR", {"14", "20", "30", "40", "50", "70"}, 2)
+    Dim recs() As String = Records(FileCreato("RID_3_2026_000001.txt"), "IR", {"14", "20", "30", "40", "50", "70"}, 2)
     Assert.Equal("A1B2C" & "03069" & strOggi, Campo(recs(0), 4, 19))
     ' The debtor's bank and account come from its IBAN.
     Assert.Equal("150127" & "50000" & "0000000025050" & "-" & BANCA1 & "05428" & "11101" & "000000123456", Campo(recs(1), 23, 91))
@@ -193,7 +205,7 @@ Public Class FileBancaTest
     Dim frm = Distinta(3, "A")
     oApp.Risposte.Enqueue(DialogResult.Yes)
     frm.tlbGenRid.PerformClick()
-    Dim doc As XElement = XDocument.Load(FileCreato("SDD_2026_000001.xml")).Root
+    Dim doc As XElement = XDocument.Load(FileCreato("SDD_3_2026_000001.xml")).Root
     Assert.Equal("urn:iso:std:iso:20022:tech:xsd:pain.008.001.02", doc.Name.NamespaceName)
     Dim ini As XElement = doc.Elements.Single
     Assert.Equal("2", Xml(ini, "GrpHdr/NbOfTxs"))
@@ -228,6 +240,7 @@ Public Class FileBancaTest
   <InlineData("BancaSenzaCoordinate", "La banca 2 non ha ABI, CAB e numero di conto")>
   <InlineData("SenzaCreditorId", "Codice identificativo del creditore SEPA della ditta mancante: indicarlo nei dati ditta")>
   <InlineData("SenzaMandato", "Scadenza del 15/01/2027 del conto 1001 Bianchi Luigi S.r.l.: mancano codice e data del mandato SEPA")>
+  <InlineData("RidSenzaConto", "Scadenza del 15/01/2027 del conto 1001 Bianchi Luigi S.r.l.: mancano ABI, CAB e numero di conto del debitore")>
   <InlineData("AltroTipo", "I bonifici si generano solo per le distinte di pagamento")>
   Public Sub FileRifiutato(ByVal strCaso As String, ByVal strMsg As String)
     Select Case strCaso
@@ -239,16 +252,20 @@ Public Class FileBancaTest
         Distinta(2, "A").cmdGenAbi.PerformClick()
       Case "BancaSenzaCoordinate"
         Distinta(2, "A", 2).cmdGenAbi.PerformClick()
-      Case "SenzaCreditorId", "SenzaMandato"
+      Case "SenzaCreditorId", "SenzaMandato", "RidSenzaConto"
         Opzione("OPZIONI", ".", "GestRID")
         InserisciIncassi()
         If strCaso = "SenzaCreditorId" Then
           oMenu.EseguiComando("UPDATE tabanaz SET tb_azcredid = '' WHERE codditt = @p0", "DEMO")
-        Else
+        ElseIf strCaso = "SenzaMandato" Then
           oMenu.EseguiComando("UPDATE scaden SET sc_idmandrid = '' WHERE codditt = @p0 AND sc_conto = @p1 AND sc_tippaga = 3", "DEMO", 1001)
+        Else
+          ' The old flow: ABI and CAB but no IBAN nor account.
+          oMenu.EseguiComando("UPDATE scaden SET sc_iban = '', sc_abi = 3069, sc_cab = 1601 WHERE codditt = @p0 AND sc_conto = @p1 AND sc_tippaga = 3",
+                              "DEMO", 1001)
         End If
         Dim frm = Distinta(3, "A")
-        oApp.Risposte.Enqueue(DialogResult.Yes)
+        oApp.Risposte.Enqueue(If(strCaso = "RidSenzaConto", DialogResult.No, DialogResult.Yes))
         frm.tlbGenRid.PerformClick()
       Case "AltroTipo"
         Distinta(2, "A").tlbGenBonif.PerformClick()
