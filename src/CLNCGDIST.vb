@@ -66,6 +66,8 @@ Public Module CLNCGDIST
     Dim bDist As Boolean = nStato <> EnumStato.Vuoto
     If Not bDist Then
       frm.oCleDist.Ripristina()
+      ' The grid lets go of the slip's rows, also of a table the save took out of the DataSet.
+      frm.dcDist.DataSource = Nothing
       For Each ctl As Object In Membri(frm, strCampiDist).Concat(Membri(frm, strCampiCalcolati))
         If TypeOf ctl Is NTSTextBoxNum Then ctl.Text = "0" Else If TypeOf ctl Is NTSTextBox Then ctl.Text = ""
       Next

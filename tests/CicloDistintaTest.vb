@@ -147,6 +147,20 @@ Public Class CicloDistintaTest
     Assert.Equal(2L, Valore("SELECT COUNT(*) FROM scaden WHERE sc_fldis = 'S'"))
   End Sub
 
+  <Theory>
+  <InlineData("FRMCGDIST")>
+  <InlineData("FRMCGDIST_F")>
+  Public Sub NuovaDopoIlSalvataggioConLaRigaCorrenteOltreLeRighe(ByVal strForm As String)
+    Dim frm = Avvia(strForm)
+    NuovaQuadrata(frm, 5, "D")
+    frm.grvRighe.FocusedRowHandle = 1
+    frm.tlbSalva.PerformClick()
+    Nuovo(frm, 2, "A", 1)
+    Assert.Equal(1, frm.grvRighe.RowCount)
+    Assert.Equal(103, CInt(frm.grvRighe.GetRowCellValue(0, "sc_numpar")))
+    Assert.Empty(oApp.Messaggi)
+  End Sub
+
   ''' <summary>Rules of the save: numbering per type and year, refusals, released items.</summary>
   <Fact>
   Public Sub NumerazionePerTipoEAnno()
