@@ -49,6 +49,23 @@ Public Class BarraStrumentiTest
   <Theory>
   <InlineData("FRMCGDIST")>
   <InlineData("FRMCGDIST_F")>
+  Public Sub F9DaUnaCellaInModificaSalva(ByVal strForm As String)
+    Dim frm = Avvia(strForm)
+    CicloDistintaTest.NuovaQuadrata(frm)
+    Dim dgv As DataGridView = frm.grRighe.DataGridView
+    dgv.Focus()
+    dgv.CurrentCell = dgv.Rows(1).Cells("sc_flsaldato")
+    dgv.BeginEdit(False)
+    ' The message loop's first steps for a key pressed in the cell's editor
+    Dim msgF9 As Message = Message.Create(dgv.EditingControl.Handle, &H100, New IntPtr(Keys.F9), IntPtr.Zero)
+    If Not Application.FilterMessage(msgF9) Then dgv.EditingControl.PreProcessMessage(msgF9)
+    Assert.False(frm.grRighe.Visible)
+    Assert.Equal(2L, Valore("SELECT COUNT(*) FROM scaden WHERE sc_fldis = 'S'"))
+  End Sub
+
+  <Theory>
+  <InlineData("FRMCGDIST")>
+  <InlineData("FRMCGDIST_F")>
   Public Sub ZoomSulNumeroApreLaRegistrazioneDelConto(ByVal strForm As String)
     Dim frm = Avvia(strForm)
     CicloDistintaTest.NuovaQuadrata(frm)

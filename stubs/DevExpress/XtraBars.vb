@@ -249,7 +249,7 @@ Namespace DevExpress.XtraBars
 
     Public Class BarManager
         Inherits Component
-        Implements ISupportInitialize
+        Implements ISupportInitialize, IMessageFilter
 
         Private ReadOnly _map As New Dictionary(Of BarItem, List(Of ToolStripItem))
         Private ReadOnly _strips As New List(Of ToolStrip)
@@ -341,9 +341,9 @@ Namespace DevExpress.XtraBars
 
             Dim f = TryCast(Form, System.Windows.Forms.Form)
             If f IsNot Nothing Then
-                f.KeyPreview = True
-                AddHandler f.KeyDown, AddressOf OnFormKeyDown
                 _hookedForm = f
+                Application.AddMessageFilter(Me)
+                AddHandler f.Disposed, AddressOf OnFormDisposed
             End If
         End Sub
 
@@ -358,7 +358,8 @@ Namespace DevExpress.XtraBars
             Next
             _map.Clear()
             If _hookedForm IsNot Nothing Then
-                RemoveHandler _hookedForm.KeyDown, AddressOf OnFormKeyDown
+                Application.RemoveMessageFilter(Me)
+                RemoveHandler _hookedForm.Disposed, AddressOf OnFormDisposed
                 _hookedForm = Nothing
             End If
         End Sub
@@ -443,16 +444,29 @@ Namespace DevExpress.XtraBars
 
         ' ---- shortcuts ----
 
-        Private Sub OnFormKeyDown(sender As Object, e As KeyEventArgs)
-            If e.Handled Then Return
+        ''' <summary>
+        ''' A key pressed in the form, whichever of its controls has the keyboard (a grid cell's editor
+        ''' too), is an item's shortcut before the control gets it: Mono's controls don't all hand their
+        ''' keys to the form's KeyPreview.
+        ''' </summary>
+        Private Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+            Const WM_KEYDOWN = &H100, WM_SYSKEYDOWN = &H104
+            If m.Msg <> WM_KEYDOWN AndAlso m.Msg <> WM_SYSKEYDOWN Then Return False
+            Dim target = Control.FromChildHandle(m.HWnd)
+            If target Is Nothing OrElse target.FindForm() IsNot _hookedForm Then Return False
+            Dim key = CType(m.WParam.ToInt32(), Keys) Or Control.ModifierKeys
             For Each item In AllItems()
                 Dim sc = item.ItemShortcut
-                If sc Is Nothing OrElse sc.Key = Keys.None OrElse sc.Key <> e.KeyData Then Continue For
+                If sc Is Nothing OrElse sc.Key = Keys.None OrElse sc.Key <> key Then Continue For
                 If Not item.Enabled OrElse Not item.Visible Then Continue For
-                e.Handled = True
                 item.PerformClick()
-                Return
+                Return True
             Next
+            Return False
+        End Function
+
+        Private Sub OnFormDisposed(sender As Object, e As EventArgs)
+            ClearBuilt()
         End Sub
 
         ''' <summary>Items, then any item reachable only through bar or sub-item links.</summary>
