@@ -558,7 +558,7 @@ Partial Class FRMCGDIST
         '
         'edCausale
         '
-        Me.edCausale.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+        Me.edCausale.Cursor = System.Windows.Forms.Cursors.Default
         Me.edCausale.EditValue = "0"
         Me.edCausale.Location = New System.Drawing.Point(59, 53)
         Me.edCausale.Name = "edCausale"

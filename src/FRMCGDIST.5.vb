@@ -309,8 +309,10 @@ Partial Public Class FRMCGDIST
       Else
         GctlSetVisEnab(sc_conto, True)
         GctlSetVisEnab(xx_conto, True)
-        sc_controp.Visible = False
-        xx_controp.Visible = False
+        If Not (oMenu.ModuliDittaDitt(DittaCorrente) And 33554432) <> 0 Then
+          sc_controp.Visible = False
+          xx_controp.Visible = False
+        End If
       End If
       ' Loaded rows are accepted as unchanged before binding, so only later edits count as
       ' changes.

@@ -377,6 +377,7 @@ Partial Public Class FRMCGDIST
 
          'Innanzitutto riempio TTSCADEN2
          If Not oCleDist.RiempiTTScaden2(nPosTTSCAD2) Then
+            oMenu.ResetTblInstId("TTSCADEN2", False, nPosTTSCAD2)
             Exit Sub
          End If
 
@@ -386,7 +387,10 @@ Partial Public Class FRMCGDIST
                      & " and {TTSCADEN2.instid} = " & nPosTTSCAD2
 
          vettReport = oMenu.ReportPEInit(DittaCorrente, Me, "BSCGDIST", "Reports9", " ", 0, 0, "BSCGSTEF.RPT", False, "Stampa Effetti", False)
-         If vettReport Is Nothing Then Exit Sub
+         If vettReport Is Nothing Then
+            oMenu.ResetTblInstId("TTSCADEN2", False, nPosTTSCAD2)
+            Exit Sub
+         End If
          ' Each column i of vettReport is one report: row 0 holds its handle and row 2 its
          ' selection formula text.
          For i = LBound(vettReport, 2) To UBound(vettReport, 2)

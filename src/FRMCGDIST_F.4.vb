@@ -368,7 +368,7 @@ Partial Public Class FRMCGDIST_F
         edTotContoSpeseV.Size = New System.Drawing.Size(99, 20)
         edTotContoSpeseV.TabIndex = 89
         edTotConto.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        edTotConto.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+        edTotConto.Cursor = System.Windows.Forms.Cursors.Default
         edTotConto.EditValue = "0"
         edTotConto.Location = New System.Drawing.Point(634, 22)
         edTotConto.Name = "edTotConto"

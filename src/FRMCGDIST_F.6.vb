@@ -240,7 +240,6 @@ Partial Public Class FRMCGDIST_F
                 GctlSetVisEnab(xx_conto, True)
 
                 ' Counterparty columns stay visible only when module bit 33554432 is licensed.
-                ' When a list is opened they are always hidden in this branch.
                 If (oMenu.ModuliDittaDitt(DittaCorrente) And 33554432) = 0 Then
                     sc_controp.Visible = False
                     xx_controp.Visible = False
@@ -416,8 +415,10 @@ Partial Public Class FRMCGDIST_F
             Else
                 GctlSetVisEnab(sc_conto, True)
                 GctlSetVisEnab(xx_conto, True)
-                sc_controp.Visible = False
-                xx_controp.Visible = False
+                If (oMenu.ModuliDittaDitt(DittaCorrente) And 33554432) = 0 Then
+                    sc_controp.Visible = False
+                    xx_controp.Visible = False
+                End If
             End If
 
             dsDist.AcceptChanges()

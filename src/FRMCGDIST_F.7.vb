@@ -379,12 +379,18 @@ Partial Public Class FRMCGDIST_F
             ' It is reset again after the loop and in Catch, so the temporary rows are released
             ' even when printing throws.
             oMenu.ResetTblInstId("TTSCADEN2", False, intInstid)
-            If oCleDist.RiempiTTScaden2(intInstid) = False Then Exit Sub
+            If oCleDist.RiempiTTScaden2(intInstid) = False Then
+                oMenu.ResetTblInstId("TTSCADEN2", False, intInstid)
+                Exit Sub
+            End If
             ' The selection limits the report to the current company and to the rows written under
             ' this instance id.
             strFilter = "{TTSCADEN2.codditt} = " & CStrSQL(DittaCorrente) & " and {TTSCADEN2.instid} = " & intInstid
             sqlStrutt = oMenu.ReportPEInit(DittaCorrente, Me, "BSCGDIST", "Reports9", " ", 0, 0, "BSCGSTEF.RPT", False, "Stampa Effetti")
-            If sqlStrutt Is Nothing Then Exit Sub
+            If sqlStrutt Is Nothing Then
+                oMenu.ResetTblInstId("TTSCADEN2", False, intInstid)
+                Exit Sub
+            End If
 
             ' sqlStrutt is a two-dimensional array with one column per report job. Row 0 holds the
             ' job handle and row 2 its selection formula.
