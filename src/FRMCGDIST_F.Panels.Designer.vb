@@ -6,7 +6,7 @@ Partial Public Class FRMCGDIST_F
 
 #Region " Codice generato dalla finestra di progettazione di Windows Form "
 
-    Private Sub InitializeComponentPart2()
+    Private Sub InitializePanels()
 
         'Nota: la procedura che segue è richiesta da Progettazione Windows Form
         'Può essere modificata utilizzando Progettazione Windows Form.

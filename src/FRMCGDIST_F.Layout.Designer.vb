@@ -2,7 +2,7 @@ Imports SytaVan.CLN__STD
 Partial Class FRMCGDIST_F
     Inherits SytaVan.FRM__CHIL
 
-    Private Sub InitializeComponentPart4()
+    Private Sub InitializeLayout()
         sc_insolu.VisibleIndex = 24
         sc_insolu.Width = 100
         sc_darave.AppearanceCell.BackColor = System.Drawing.Color.FromArgb(235, 235, 235)

@@ -1,7 +1,7 @@
 Partial Public Class FRMCGDIST
     Inherits FRM__CHIL
 
-    Private Sub InitializeComponentPart2()
+    Private Sub InitializePanels()
         '
         'edNumreg
         '

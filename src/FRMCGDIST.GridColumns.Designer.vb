@@ -13,7 +13,7 @@ Partial Public Class FRMCGDIST
 
 #Region " Windows Form Designer generated code "
 
-    Private Sub InitializeComponentPart4()
+    Private Sub InitializeGridColumns()
         ' 
         ' xx_codpaga
         ' 

@@ -753,10 +753,10 @@ Partial Class FRMCGDIST
         Me.edNumreg.Properties.AppearanceDisabled.ForeColor = System.Drawing.Color.Black
         Me.edNumreg.Properties.AppearanceDisabled.Options.UseForeColor = True
         Me.edNumreg.Properties.AutoHeight = False
-        InitializeComponentPart2()
-        InitializeComponentPart3()
-        InitializeComponentPart4()
-        InitializeComponentPart5()
+        InitializePanels()
+        InitializeGrid()
+        InitializeGridColumns()
+        InitializeLayout()
     End Sub
 #End Region
 End Class

@@ -3,7 +3,7 @@ Partial Public Class FRMCGDIST_F
 
 #Region " Codice generato da Progettazione Windows Form "
 
-	Private Sub InitializeComponentPart3()
+	Private Sub InitializeGrid()
 		'
 		'edTotale
 		'

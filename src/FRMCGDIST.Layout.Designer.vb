@@ -7,7 +7,7 @@ Partial Class FRMCGDIST
     'NOTA: la procedura che segue è richiesta da Progettazione Windows Form
     'Può essere modificata in Progettazione Windows Form. 
     'Non modificarla nell'editor del codice.
-    Private Sub InitializeComponentPart5()
+    Private Sub InitializeLayout()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FRMCGDIST))
         Me.sc_tiposeqrid.FilterMode = DevExpress.XtraGrid.ColumnFilterMode.DisplayText
         Me.sc_tiposeqrid.Name = "sc_tiposeqrid"

@@ -752,9 +752,9 @@ Partial Class FRMCGDIST_F
         Me.edEsaltro.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
         Me.edEsaltro.Properties.AppearanceDisabled.ForeColor = System.Drawing.Color.Black
         Me.edEsaltro.Properties.AppearanceDisabled.Options.UseForeColor = True
-        Me.InitializeComponentPart2()
-        Me.InitializeComponentPart3()
-        Me.InitializeComponentPart4()
+        Me.InitializePanels()
+        Me.InitializeGrid()
+        Me.InitializeLayout()
     End Sub
 
 End Class

@@ -1,7 +1,7 @@
 Partial Class FRMCGDIST
     Inherits SytaVan.FRM__CHIL
 
-    Private Sub InitializeComponentPart3()
+    Private Sub InitializeGrid()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FRMCGDIST))
         Me.lbConto.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.lbConto.Location = New System.Drawing.Point(202, 27)
