@@ -29,7 +29,7 @@ Partial Public Class CLECGDIST
   Public bStampaRiferimentiFatture As Boolean
   Public strPathFileAbi As String = ""
   ''' <summary>Instance ids of the analytic allocation's temporary tables (licensed module only).</summary>
-  Public lIIttproesebappo As Integer
+  Public lIIttproesec As Integer
   Public lIItttasks As Integer
   ''' <summary>Second analytic allocation module: not licensed here.</summary>
   Public bCa2 As Boolean = False

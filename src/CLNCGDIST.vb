@@ -208,7 +208,7 @@ Public Module CLNCGDIST
     If nTipo = 1 Then oCle.strDatvalConto = strData Else oCle.strDatvalSpese = strData
   End Sub
 
-#Region " Fields without a handler in the screens' files "
+#Region " Field handlers "
 
   ''' <summary>
   ''' Looks the code up in its table: the description goes to the label (and the record to dtt);

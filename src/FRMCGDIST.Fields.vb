@@ -60,18 +60,17 @@ Partial Public Class FRMCGDIST
     End Sub
     Public Overridable Sub tlbGenRid_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbGenRid.ItemClick
         Dim sNomeFile As String = ""
-        Dim dres As DialogResult
-        Dim bRidExt As Boolean = False
+        Dim bSepa As Boolean = False
         Try
             If Not Salva() Then Exit Sub
             SetStato(EnumStato.Visual)
-            ' Yes, the default, selects the SEPA layout (bRidExt True). No selects the old layout.
+            ' Yes, the default, selects the SEPA layout (bSepa True). No selects the old layout.
             If oApp.MsgBoxInfoYesNo_DefYes(oApp.Tr(Me, 130198283107761128, "Generazione RID secondo il tracciato SEPA (SI) o con il vecchio tracciato (NO)?")) = Windows.Forms.DialogResult.Yes Then
-                bRidExt = True
+                bSepa = True
             End If
 
             Me.Cursor = Cursors.WaitCursor
-            If oCleDist.GenRid(edOperat.Text, edDistData.Text, sNomeFile, bRidExt) Then
+            If oCleDist.GenRid(edOperat.Text, edDistData.Text, sNomeFile, bSepa) Then
                 oApp.MsgBoxInfo(oApp.Tr(Me, 128891139745065914, "Elaborazione completata. Creato il file " & ChrW(124) & sNomeFile & ChrW(124)))
                 If IsBis() Then
                     If System.IO.File.Exists(GetNomeFile(sNomeFile)) Then
@@ -87,7 +86,6 @@ Partial Public Class FRMCGDIST
     End Sub
     Public Overridable Sub cbEscomp_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbEscomp.SelectedIndexChanged
         Dim strDescr As String = ""
-        Dim dDatita As Date
         Try
             ' "A" shows edEsaltro, filled from tb_escomp of the first dttAnaz row. Any other
             ' choice hides it and sets it to 0.
@@ -192,14 +190,14 @@ Partial Public Class FRMCGDIST
 
             dlg = CType(NTSNewFormModal("FRMCGPNN1"), FRMCGPNN1)
             dlg.Init(oMenu, Nothing, DittaCorrente, Nothing)
-            dlg.edDescr1.Text = CLN__STD.NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_1").ToString)
-            dlg.edDescr2.Text = CLN__STD.NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_2").ToString)
-            dlg.edDescr3.Text = CLN__STD.NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_3").ToString)
-            dlg.edDescr4.Text = CLN__STD.NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_4").ToString)
-            dlg.edDescr5.Text = CLN__STD.NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_5").ToString)
-            dlg.edDescr6.Text = CLN__STD.NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_6").ToString)
-            dlg.edDescr7.Text = CLN__STD.NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_7").ToString)
-            dlg.edDescr8.Text = CLN__STD.NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_8").ToString)
+            dlg.edDescr1.Text = CLN__STD.NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_1"))
+            dlg.edDescr2.Text = CLN__STD.NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_2"))
+            dlg.edDescr3.Text = CLN__STD.NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_3"))
+            dlg.edDescr4.Text = CLN__STD.NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_4"))
+            dlg.edDescr5.Text = CLN__STD.NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_5"))
+            dlg.edDescr6.Text = CLN__STD.NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_6"))
+            dlg.edDescr7.Text = CLN__STD.NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_7"))
+            dlg.edDescr8.Text = CLN__STD.NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_8"))
             dlg.ShowDialog()
             If dlg.bOk Then
                 Me.dsDist.Tables("PNNOTE").Rows(0)("py_note_1") = dlg.edDescr1.Text
@@ -265,7 +263,7 @@ Partial Public Class FRMCGDIST
             obj_CLDP.ctlPar2 = 2
             obj_CLDP.ctlPar3 = CLN__STD.NTSCDate(edDatreg.Text)
             obj_CLDP.ctlPar4 = oCleDist.lNumreg
-            obj_CLDP.strOpen = oCleDist.lIIttproesebappo.ToString & ";" & oCleDist.lIItttasks.ToString
+            obj_CLDP.strOpen = oCleDist.lIIttproesec.ToString & ";" & oCleDist.lIItttasks.ToString
             ' The posting side of the expense total depends on the due-date type. For type "A", a
             ' negative total goes on side "A" and a zero or positive one on "D". Any other type
             ' reverses this. The amounts passed are always made non-negative, e.g. total -150.00

@@ -16,7 +16,7 @@ Partial Public Class FRMCGDIST
       InitControls()
       cbEscomp.SelectedIndex = 0
       edEsaltro.Visible = False
-      SetStato(0)
+      SetStato(EnumStato.Vuoto)
       GctlSetRoules()
       ' Each option is read once when the form opens. A stored "0" gives False and "-1" gives
       ' True. Any text CBool cannot convert throws, and the Catch then skips every remaining load
@@ -42,9 +42,9 @@ Partial Public Class FRMCGDIST
       ' This condition must stay identical to the one in FormClosing, so the instance ids captured
       ' here are the ones reset on close.
       If (((oMenu.ModuliDittaDitt(DittaCorrente) And 128) <> 0) Or ((oMenu.ModuliSupDittaDitt(DittaCorrente) And 128) <> 0)) And ((oMenu.ModuliDittaDitt(DittaCorrente) And 131072) <> 0) Then
-        oCleDist.lIIttproesebappo = oMenu.GetTblInstId("TTPROESEC", False)
+        oCleDist.lIIttproesec = oMenu.GetTblInstId("TTPROESEC", False)
         oCleDist.lIItttasks = oMenu.GetTblInstId("TTTASKS", False)
-        oMenu.ResetTblInstId("TTPROESEC", False, oCleDist.lIIttproesebappo)
+        oMenu.ResetTblInstId("TTPROESEC", False, oCleDist.lIIttproesec)
         oMenu.ResetTblInstId("TTTASKS", False, oCleDist.lIItttasks)
       End If
       edValuta.Enabled = False
@@ -78,7 +78,7 @@ Partial Public Class FRMCGDIST
       End If
     End If
     If ((oMenu.ModuliDittaDitt(DittaCorrente) And 128) <> 0 Or (oMenu.ModuliSupDittaDitt(DittaCorrente) And 128) <> 0) And (oMenu.ModuliDittaDitt(DittaCorrente) And 131072) <> 0 Then
-      oMenu.ResetTblInstId("TTPROESEC", False, oCleDist.lIIttproesebappo)
+      oMenu.ResetTblInstId("TTPROESEC", False, oCleDist.lIIttproesec)
       oMenu.ResetTblInstId("TTTASKS", False, oCleDist.lIItttasks)
     End If
   End Sub
@@ -96,9 +96,9 @@ Partial Public Class FRMCGDIST
   Public Overridable Sub tlbNuovo_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) _
                                                 Handles tlbNuovo.ItemClick
     Dim strDistTipo As String = ""
-    Dim icod As Integer = 0
+    Dim nPosTippaga As Integer = 0
     Dim iEscomp As Integer = 0
-    Dim cle As CLE__CLDP
+    Dim oParam As CLE__CLDP
     Dim dttAz As New DataTable
     Try
       ' Validazione ultimo controllo attivo (che potrebbe non aver perso il focus)
@@ -108,16 +108,16 @@ Partial Public Class FRMCGDIST
       oCleDist.bInApri = True
       edNumreg.Text = "0"
 
-      cle = New CLE__CLDP
-      cle.dPar1 = NTSCInt(edValuta.Text)
-      cle.strPar1 = ""
-      cle.strPar2 = "BNCGDIST:SELSCAD"
-      oMenu.RunChild("SytaVan", "FRMCGSESC", "", DittaCorrente, "", "BNCGSESC", cle, "", True, True)
+      oParam = New CLE__CLDP
+      oParam.dPar1 = NTSCInt(edValuta.Text)
+      oParam.strPar1 = ""
+      oParam.strPar2 = "BNCGDIST:SELSCAD"
+      oMenu.RunChild("SytaVan", "FRMCGSESC", "", DittaCorrente, "", "BNCGSESC", oParam, "", True, True)
       'Standard di navigazione, Se CLE__CLDP restituisce blank esco
-      If cle.strPar1 = "" Then Exit Sub
-      icod = cle.strPar1.ToUpper.IndexOf("SC_TIPPAGA =")
-      ' Se cle non torna vuoto, testo la = 1 oppure = 2 per paga trattrde o riba
-      strDistTipo = cle.strPar1.Substring(icod + 13, 1)
+      If oParam.strPar1 = "" Then Exit Sub
+      nPosTippaga = oParam.strPar1.ToUpper.IndexOf("SC_TIPPAGA =")
+      ' Se oParam non torna vuoto, testo la = 1 oppure = 2 per paga tratte o riba
+      strDistTipo = oParam.strPar1.Substring(nPosTippaga + 13, 1)
       Select Case strDistTipo
         Case "1"
           strDescrDist = oApp.Tr(Me, 128891139146159914, "Tratta")
@@ -142,7 +142,7 @@ Partial Public Class FRMCGDIST
           iEscomp = NTSCInt(edEsaltro.Text)
       End Select
       Cursor = Cursors.WaitCursor
-      If Not oCleDist.Nuovo(cle.strPar1, cle.dPar1, strDistTipo, DateTime.Now.Year, oCleDist.lDistNum, _
+      If Not oCleDist.Nuovo(oParam.strPar1, oParam.dPar1, strDistTipo, DateTime.Now.Year, oCleDist.lDistNum, _
                             edDatreg.Text, iEscomp, cbEscomp.SelectedValue, dsDist) Then
         Cursor = Cursors.Default
         Exit Sub
@@ -160,10 +160,10 @@ Partial Public Class FRMCGDIST
 
       ' Passive drafts and RIBA (type 1 or 2 on side 'D') show the counterpart columns instead of
       ' the account columns.
-      If (cle.strPar1.ToUpper.IndexOf("SC_TIPPAGA = 1") > -1 Or _
-          cle.strPar1.ToUpper.IndexOf("SC_TIPPAGA = 2") > -1) And _
-          cle.strPar1.ToUpper.IndexOf("SC_DARAVE = 'D'") > -1 Then
-        'Riba passive e Train passivi
+      If (oParam.strPar1.ToUpper.IndexOf("SC_TIPPAGA = 1") > -1 Or _
+          oParam.strPar1.ToUpper.IndexOf("SC_TIPPAGA = 2") > -1) And _
+          oParam.strPar1.ToUpper.IndexOf("SC_DARAVE = 'D'") > -1 Then
+        'Riba passive e tratte passive
         sc_conto.Visible = False
         xx_conto.Visible = False
         GctlSetVisEnab(sc_controp, True)
@@ -197,7 +197,7 @@ Partial Public Class FRMCGDIST
       dcDist.DataSource = dsDist.Tables("SCADEN")
       grRighe.DataSource = dcDist
       Calcolatotali()
-      SetStato(1)
+      SetStato(EnumStato.Nuovo)
       GctlApplicaDefaultValue(False)
       ' Registration number and batch date are written again after the defaults are applied, so
       ' the generated values are what stays on screen.
@@ -220,14 +220,14 @@ Partial Public Class FRMCGDIST
   Public Overridable Sub tlbApri_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) _
                                                 Handles tlbApri.ItemClick
     Dim lConto As Integer = 0
-    Dim deConto As Decimal = 0
-    Dim deContoTotV As Decimal = 0
+    Dim dTotConto As Decimal = 0
+    Dim dTotContoV As Decimal = 0
     Dim lContoSpese As Integer = 0
-    Dim deContoSpese As Decimal = 0
-    Dim deContoSpeseV As Decimal = 0
+    Dim dTotContoSpese As Decimal = 0
+    Dim dTotContoSpeseV As Decimal = 0
     Dim strDescr As String = ""
     Dim strDatdoc As String = ""
-    Dim ndoto As Integer = 0
+    Dim nNumdoc As Integer = 0
     Try
       ' Validazione ultimo controllo attivo (che potrebbe non aver perso il focus)
       ValidaLastControl()
@@ -242,7 +242,7 @@ Partial Public Class FRMCGDIST
       oCleDist.strDatreg = edDatreg.Text
       oCleDist.lNumreg = NTSCInt(edNumreg.Text)
       If Not oCleDist.Apri(cbEscomp.SelectedValue, strDescr, strDatdoc, lConto, _
-                      lContoSpese, deConto, deContoTotV, deContoSpese, deContoSpeseV, dsDist, ndoto) Then
+                      lContoSpese, dTotConto, dTotContoV, dTotContoSpese, dTotContoSpeseV, dsDist, nNumdoc) Then
         Cursor = Cursors.Default
         Exit Sub
       End If
@@ -275,11 +275,11 @@ Partial Public Class FRMCGDIST
       edOperat.Text = dsDist.Tables("SCADEN").Rows(0).Item("sc_opdist").ToString
       edBanca.Text = dsDist.Tables("SCADEN").Rows(0).Item("sc_codbanc").ToString
       edConto.Text = lConto.ToString
-      edTotConto.Text = deConto.ToString
-      edTotContoV.Text = deContoTotV.ToString
+      edTotConto.Text = dTotConto.ToString
+      edTotContoV.Text = dTotContoV.ToString
       edContoSpese.Text = lContoSpese.ToString
-      edTotContoSpese.Text = deContoSpese.ToString
-      edTotContoSpeseV.Text = deContoSpeseV.ToString
+      edTotContoSpese.Text = dTotContoSpese.ToString
+      edTotContoSpeseV.Text = dTotContoSpeseV.ToString
       edDescr.Text = strDescr
       ' The batch date shown is the document date when Apri returns one. Otherwise it is the
       ' registration date, replacing the sc_dtdist value set above.
@@ -319,9 +319,9 @@ Partial Public Class FRMCGDIST
       dsDist.AcceptChanges()
       dcDist.DataSource = dsDist.Tables("SCADEN")
       grRighe.DataSource = dcDist
-      edNumdoc.Text = ndoto.ToString
+      edNumdoc.Text = nNumdoc.ToString
       Calcolatotali()
-      SetStato(2)
+      SetStato(EnumStato.Visual)
       ColoraGriglia()
       Cursor = Cursors.Default
       ' Cleared last so the loading steps do not make Ripristina ask for confirmation.
@@ -380,7 +380,7 @@ Partial Public Class FRMCGDIST
       dsDist.Tables.Clear()
       oCleDist.bNew = False
       oCleDist.bOpen = False
-      SetStato(0)
+      SetStato(EnumStato.Vuoto)
     Catch ex As Exception
       Dim msg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
@@ -395,7 +395,7 @@ Partial Public Class FRMCGDIST
       Cursor = Cursors.WaitCursor
       oCleDist.Cancella()
       Cursor = Cursors.Default
-      SetStato(0)
+      SetStato(EnumStato.Vuoto)
     Catch ex As Exception
       Cursor = Cursors.Default
       Dim msg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
@@ -410,7 +410,7 @@ Partial Public Class FRMCGDIST
         If oApp.MsgBoxInfoYesNo_DefNo(oApp.Tr(Me, 128237875065280467, "Confermi l'abbandono?")) = Windows.Forms.DialogResult.No Then Exit Sub
       End If
       oCleDist.Ripristina()
-      SetStato(0)
+      SetStato(EnumStato.Vuoto)
     Catch ex As Exception
       Dim msg As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try

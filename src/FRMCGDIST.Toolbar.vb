@@ -25,7 +25,7 @@ Partial Public Class FRMCGDIST
             NTSZOOM.strIn = edCausale.Text
             NTSZOOM.ZoomStrIn("ZOOMTABCAUC", DittaCorrente, oCleZoomPar)
             ' The field is written back only when the zoom returns a different code.
-            If NTSZOOM.strIn <> edCausale.Text Then [edCausale].NTSTextDB = NTSZOOM.strIn
+            If NTSZOOM.strIn <> edCausale.Text Then edCausale.NTSTextDB = NTSZOOM.strIn
             'Sono sul codice numero reg.            
          ElseIf edNumreg.Focused Then
 
@@ -58,8 +58,8 @@ Partial Public Class FRMCGDIST
             oCleZoomPar.bStanziamenti = False
             NTSZOOM.ZoomStrIn("ZOOMPARTITARI", DittaCorrente, oCleZoomPar)
             If Not oCleZoomPar.lNumreg = 0 Then
-                  [edDatreg].NTSTextDB = oCleZoomPar.strDatreg
-                  [edNumreg].NTSTextDB = oCleZoomPar.lNumreg.ToString()               
+                  edDatreg.NTSTextDB = oCleZoomPar.strDatreg
+                  edNumreg.NTSTextDB = oCleZoomPar.lNumreg.ToString()               
                ' The batch opens by itself only when Open is currently allowed.
                If tlbApri.Enabled Then
                   tlbApri_ItemClick(tlbApri, Nothing)
@@ -72,7 +72,7 @@ Partial Public Class FRMCGDIST
             oCleZoomPar.bTipoProposto = True
             NTSZOOM.strIn = edConto.Text
             NTSZOOM.ZoomStrIn("ZOOMANAGRA", DittaCorrente, oCleZoomPar)
-            If NTSZOOM.strIn <> edConto.Text Then [edConto].NTSTextDB = NTSZOOM.strIn
+            If NTSZOOM.strIn <> edConto.Text Then edConto.NTSTextDB = NTSZOOM.strIn
             'Sono sul codice conto Spese			
          ElseIf edContoSpese.Focused Then
             SetFastZoom(edContoSpese.Text, oCleZoomPar)
@@ -81,7 +81,7 @@ Partial Public Class FRMCGDIST
             oCleZoomPar.bTipoProposto = True
             NTSZOOM.strIn = edContoSpese.Text
             NTSZOOM.ZoomStrIn("ZOOMANAGRA", DittaCorrente, oCleZoomPar)
-            If NTSZOOM.strIn <> edContoSpese.Text Then [edContoSpese].NTSTextDB = NTSZOOM.strIn
+            If NTSZOOM.strIn <> edContoSpese.Text Then edContoSpese.NTSTextDB = NTSZOOM.strIn
             'GRIGLIA ABI - CAB
          ElseIf grRighe.ContainsFocus Then
             ' The CAB zoom is filtered by the ABI of the same row, carried in strDescr.
@@ -109,31 +109,31 @@ Partial Public Class FRMCGDIST
 
    Public Overridable Sub tlbRecordNuovo_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbRecordNuovo.ItemClick
 
-      Dim Cars As String = ""
-      Dim Rit As Integer = 0
+      Dim strTippaga As String = ""
+      Dim nPosTippaga As Integer = 0
 
       Try
-         Dim oCleApp1 As New CLE__CLDP
-         oCleApp1.dPar1 = NTSCInt([edValuta].Text)
-         oCleApp1.strPar1 = ""
-         oCleApp1.strPar2 = "BNCGDIST:SELSCAD"
+         Dim oParam As New CLE__CLDP
+         oParam.dPar1 = NTSCInt(edValuta.Text)
+         oParam.strPar1 = ""
+         oParam.strPar2 = "BNCGDIST:SELSCAD"
          ' The payment type of the first loaded row is passed on only when rows exist; otherwise
          ' dPar2 keeps its default.
          If dsDist.Tables("SCADEN").Rows.Count > 0 Then
-            oCleApp1.dPar2 = NTSCInt(dsDist.Tables("SCADEN").Rows(0).Item("sc_tippaga"))
+            oParam.dPar2 = NTSCInt(dsDist.Tables("SCADEN").Rows(0).Item("sc_tippaga"))
          End If
-         oMenu.RunChild("SytaVan", "FRMCGSESC", "", DittaCorrente, "", "BNCGSESC", oCleApp1)
+         oMenu.RunChild("SytaVan", "FRMCGSESC", "", DittaCorrente, "", "BNCGSESC", oParam)
          ' An empty filter means no selection came back, so nothing is added.
-         If oCleApp1.strPar1 = "" Then Exit Sub
+         If oParam.strPar1 = "" Then Exit Sub
          ' ToUpper makes the search for the marker case-insensitive on the returned filter text.
-         Rit = oCleApp1.strPar1.ToUpper.IndexOf("SC_TIPPAGA =")
-         ' The marker "SC_TIPPAGA =" is 12 characters long, so Rit + 13 skips the marker and the
+         nPosTippaga = oParam.strPar1.ToUpper.IndexOf("SC_TIPPAGA =")
+         ' The marker "SC_TIPPAGA =" is 12 characters long, so nPosTippaga + 13 skips the marker and the
          ' character after it and reads one character. For example, a marker found at 40 reads the
          ' character at 53.
-         Cars = oCleApp1.strPar1.Substring(Rit + 13, 1)
+         strTippaga = oParam.strPar1.Substring(nPosTippaga + 13, 1)
          Me.Cursor = Cursors.WaitCursor
          ' The cursor is reset here because a False return exits without reaching the Catch.
-         If oCleDist.RecordNuovo(oCleApp1.strPar1, oCleApp1.dPar1) = False Then
+         If oCleDist.RecordNuovo(oParam.strPar1, oParam.dPar1) = False Then
             Me.Cursor = Cursors.Default
             Exit Sub
          End If
@@ -179,7 +179,7 @@ Partial Public Class FRMCGDIST
       Dim dNewValore As Decimal = 0
       Dim strNewValore As String = ""
       Dim dNewImporto As Decimal = 0
-      Dim dNewImportov As Decimal = 0
+      Dim dRestoV As Decimal = 0
 
       Try
          ' A negative handle means no data row is focused.
@@ -218,9 +218,9 @@ Partial Public Class FRMCGDIST
          ' split, dResto is 700.00. The foreign amount follows the same rule and is 0 when no
          ' foreign part was asked.
          dResto = NTSCDec(grvRighe.NTSGetCurrentDataRow("sc_importoda")) - dNewImporto
-         dNewImportov = NTSCDec(grvRighe.NTSGetCurrentDataRow("sc_impvalda")) - dNewValore
+         dRestoV = NTSCDec(grvRighe.NTSGetCurrentDataRow("sc_impvalda")) - dNewValore
 
-         oCleDist.SpezzaRiga(dResto, dNewImportov, dNewImporto, dNewValore, grvRighe.NTSGetCurrentDataRow("sc_darave").ToString, grvRighe.NTSGetCurrentDataRow())
+         oCleDist.SpezzaRiga(dResto, dRestoV, dNewImporto, dNewValore, grvRighe.NTSGetCurrentDataRow("sc_darave").ToString, grvRighe.NTSGetCurrentDataRow())
       Catch ex As Exception
          Dim strErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
       End Try
@@ -245,7 +245,7 @@ Partial Public Class FRMCGDIST
          ' Printing happens only after a successful save, and the state changes only after that
          ' save.
          If Not Salva() Then Exit Sub
-         SetStato(2)
+         SetStato(EnumStato.Visual)
          Stampa(1)
       Catch ex As Exception
          Dim strErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
@@ -255,7 +255,7 @@ Partial Public Class FRMCGDIST
    Public Overridable Sub tlbStampaVideo_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbStampaVideo.ItemClick
       Try
          If Not Salva() Then Exit Sub
-         SetStato(2)
+         SetStato(EnumStato.Visual)
          Stampa(0)
       Catch ex As Exception
          Dim strErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
@@ -266,7 +266,7 @@ Partial Public Class FRMCGDIST
    Public Overridable Sub tlbStampaVideoNoSave_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbStampaVideoNoSave.ItemClick
       Try
          ' "0" means no bank is set. This print does not save, so it checks the bank itself.
-         If [edBanca].Text = "0" Then
+         If edBanca.Text = "0" Then
             oApp.MsgBoxErr(oApp.Tr(Me, 129965862389317391, "Indicare prima il codice Banca"))
             Exit Sub
          End If
@@ -358,7 +358,7 @@ Partial Public Class FRMCGDIST
 
    Public Overridable Sub tlbStampaEffetti_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbStampaEffetti.ItemClick
       Dim i As Integer = 0
-      Dim nPosTTSCAD2 As Integer = 0
+      Dim nInstId As Integer = 0
       Dim vettReport As Object
       Dim nFunz As Integer = 0
       Dim strFormula As String = ""
@@ -368,27 +368,27 @@ Partial Public Class FRMCGDIST
          ' exits without a message.
          If Not (("1" = oCleDist.strDistTipo Or "2" = oCleDist.strDistTipo) And oCleDist.strTipoScadenze = "A") Then Exit Sub
          If Not Salva() Then Exit Sub
-         SetStato(2)
+         SetStato(EnumStato.Visual)
 
-         nPosTTSCAD2 = oMenu.GetTblInstId("TTSCADEN2")
+         nInstId = oMenu.GetTblInstId("TTSCADEN2")
          ' Rows left under this instance id are cleared before filling. The clear is repeated
          ' after printing and in the Catch.
-         oMenu.ResetTblInstId("TTSCADEN2", False, nPosTTSCAD2)
+         oMenu.ResetTblInstId("TTSCADEN2", False, nInstId)
 
          'Innanzitutto riempio TTSCADEN2
-         If Not oCleDist.RiempiTTScaden2(nPosTTSCAD2) Then
-            oMenu.ResetTblInstId("TTSCADEN2", False, nPosTTSCAD2)
+         If Not oCleDist.RiempiTTScaden2(nInstId) Then
+            oMenu.ResetTblInstId("TTSCADEN2", False, nInstId)
             Exit Sub
          End If
 
          'Definizione della formula per la prima stampa. Essa aiuta nel filtrale record
          'in pratica poò anche essere fatto il tutto con una singola locazione
          strFormula = "{TTSCADEN2.codditt} = " & CStrSQL(DittaCorrente) _
-                     & " and {TTSCADEN2.instid} = " & nPosTTSCAD2
+                     & " and {TTSCADEN2.instid} = " & nInstId
 
          vettReport = oMenu.ReportPEInit(DittaCorrente, Me, "BSCGDIST", "Reports9", " ", 0, 0, "BSCGSTEF.RPT", False, "Stampa Effetti", False)
          If vettReport Is Nothing Then
-            oMenu.ResetTblInstId("TTSCADEN2", False, nPosTTSCAD2)
+            oMenu.ResetTblInstId("TTSCADEN2", False, nInstId)
             Exit Sub
          End If
          ' Each column i of vettReport is one report: row 0 holds its handle and row 2 its
@@ -402,14 +402,14 @@ Partial Public Class FRMCGDIST
             ' Type and date are wrapped in single quotes so the report reads them as string
             ' literals.
             nFunz = oMenu.PESetFormula(NTSCInt(vettReport(0, i)), "TIPODIST", "'" & strDescrDist & "'")
-            nFunz = oMenu.PESetFormula(NTSCInt(vettReport(0, i)), "DATDIST", "'" & [edDistData].Text & "'")
+            nFunz = oMenu.PESetFormula(NTSCInt(vettReport(0, i)), "DATDIST", "'" & edDistData.Text & "'")
             nFunz = oMenu.ReportPEVai(NTSCInt(vettReport(0, i)))
          Next
          'Cancello la mia riga da TTSCADEN2
-         oMenu.ResetTblInstId("TTSCADEN2", False, nPosTTSCAD2)
+         oMenu.ResetTblInstId("TTSCADEN2", False, nInstId)
 
       Catch ex As Exception
-         oMenu.ResetTblInstId("TTSCADEN2", False, nPosTTSCAD2)
+         oMenu.ResetTblInstId("TTSCADEN2", False, nInstId)
          Dim strErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
       End Try
 
@@ -421,7 +421,7 @@ Partial Public Class FRMCGDIST
       Dim strData As String = ""
       Try
          If Not Salva() Then Exit Sub
-         SetStato(2)
+         SetStato(EnumStato.Visual)
          'Prima di eseguire la chiusura del file devo verificare se serve la data di valuta.
          If oCleDist.bUsaDataValBon Then
             ' The prompt repeats until a valid date or an empty answer is given. Empty means no
@@ -436,7 +436,7 @@ Partial Public Class FRMCGDIST
             strData = ""
          End If
          Me.Cursor = Cursors.WaitCursor
-         If oCleDist.GenBonifEst([edOperat].Text, [edDistData].Text, strData, strFileGen) Then
+         If oCleDist.GenBonifEst(edOperat.Text, edDistData.Text, strData, strFileGen) Then
             oApp.MsgBoxInfo(oApp.Tr(Me, 128891139722913914, "Elaborazione completata. Creato il file |" & strFileGen & "|"))
             If IsBis() Then
                ' The file is shown only when it exists under the resolved name.

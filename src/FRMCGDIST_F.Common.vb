@@ -18,7 +18,7 @@ Partial Public Class FRMCGDIST_F
     Return True
   End Function
 
-  ''' <summary>The entity's "CALCOLATOT", as on FRMCGDIST: totals recomputed, slip changed.</summary>
+  ''' <summary>On the entity's "CALCOLATOT" event the totals are recomputed and the slip is marked changed.</summary>
   Public Overrides Sub GestisciEventiEntity(ByVal sender As Object, ByRef e As NTSEventArgs)
     MyBase.GestisciEventiEntity(sender, e)
     If e.TipoEvento.Split("|"c).Any(Function(s) s.StartsWith("CALCOLATOT")) Then

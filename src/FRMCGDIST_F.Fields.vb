@@ -24,7 +24,7 @@ Partial Public Class FRMCGDIST_F
       End If
       ' File generation runs only on a saved batch. If the save fails, nothing is generated and
       ' the state stays as it was.
-      Call SetStato(2)
+      Call SetStato(EnumStato.Visual)
       If oCleDist.bUsaDataValBon Then
         ' The prompt repeats until the entry is empty or a valid date. Empty means no value date
         ' is passed.
@@ -47,20 +47,20 @@ Partial Public Class FRMCGDIST_F
         End If
       End If
       Me.Cursor = Cursors.Default 'cursore di default
-    Catch Generate As Exception
+    Catch ex As Exception
       Me.Cursor = Cursors.Default 'cursore di default
-      Dim StrTmp As String = GestError(Generate, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      Dim StrTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
   Public Overridable Sub tlbGenRid_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbGenRid.ItemClick
-    Dim sNomeFile As String = "", answ As DialogResult
+    Dim sNomeFile As String = ""
     Dim bSEPA As Boolean = False
     Try
       If Salva() = False Then
         Exit Sub
       End If
-      Call SetStato(2)
+      Call SetStato(EnumStato.Visual)
       ' Yes is the default answer and selects the SEPA layout. No selects the old layout.
       If oApp.MsgBoxInfoYesNo_DefYes(oApp.Tr(Me, 130198283107761128, "Generazione RID secondo il tracciato SEPA (SI) o con il vecchio tracciato (NO)?")) = Windows.Forms.DialogResult.Yes Then
         bSEPA = True
@@ -75,9 +75,9 @@ Partial Public Class FRMCGDIST_F
         End If
       End If
       Me.Cursor = Cursors.Default 'cursore di default
-    Catch Generate As Exception
+    Catch ex As Exception
       Me.Cursor = Cursors.Default 'cursore di default
-      Dim StrTmp As String = GestError(Generate, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      Dim StrTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -87,7 +87,6 @@ Partial Public Class FRMCGDIST_F
 #Region " Combo box "
   Public Overridable Sub cbEscomp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbEscomp.SelectedIndexChanged
     Dim StrTmp As String = ""
-    Dim dtData As Date
     Try
       ' With "A" the other-year box is shown and filled from tb_escomp. A code of 0 is not
       ' validated. Any other choice hides the box, sets it to "0", and validates tb_escomp for "C"
@@ -114,8 +113,8 @@ Partial Public Class FRMCGDIST_F
       If Not (oCleDist.bOpen) And Not oCleDist.bNew Then
         edNumreg.Text = "0"
       End If
-    Catch Generate As Exception
-      Dim strErr As String = GestError(Generate, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+    Catch ex As Exception
+      Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 #End Region
@@ -137,8 +136,8 @@ Partial Public Class FRMCGDIST_F
       End If
       Me.edNumreg.Text = "0"
 
-    Catch Generate As Exception
-      Dim strErr As String = GestError(Generate, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+    Catch ex As Exception
+      Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -148,8 +147,8 @@ Partial Public Class FRMCGDIST_F
   Public Overridable Sub edDatreg_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles edDatreg.Leave
     Try
       If edDatreg.Text <> edDatreg.OldEditValue.ToString Then Me.edNumreg.Text = "0"
-    Catch Generate As Exception
-      Dim StrTmp As String = GestError(Generate, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+    Catch ex As Exception
+      Dim StrTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -170,8 +169,8 @@ Partial Public Class FRMCGDIST_F
           NTSKeyDownEnterNotEmulateTabNow()
         End If
       End If
-    Catch Generate As Exception
-      Dim StrTmp As String = GestError(Generate, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+    Catch ex As Exception
+      Dim StrTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -207,14 +206,14 @@ Partial Public Class FRMCGDIST_F
 
       oCpnn1 = CType(NTSNewFormModal("FRMCGPNN1"), FRMCGPNN1)
       oCpnn1.Init(oMenu, Nothing, DittaCorrente, Nothing)
-      oCpnn1.edDescr1.Text = NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_1").ToString)
-      oCpnn1.edDescr2.Text = NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_2").ToString)
-      oCpnn1.edDescr3.Text = NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_3").ToString)
-      oCpnn1.edDescr4.Text = NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_4").ToString)
-      oCpnn1.edDescr5.Text = NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_5").ToString)
-      oCpnn1.edDescr6.Text = NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_6").ToString)
-      oCpnn1.edDescr7.Text = NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_7").ToString)
-      oCpnn1.edDescr8.Text = NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_8").ToString)
+      oCpnn1.edDescr1.Text = NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_1"))
+      oCpnn1.edDescr2.Text = NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_2"))
+      oCpnn1.edDescr3.Text = NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_3"))
+      oCpnn1.edDescr4.Text = NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_4"))
+      oCpnn1.edDescr5.Text = NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_5"))
+      oCpnn1.edDescr6.Text = NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_6"))
+      oCpnn1.edDescr7.Text = NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_7"))
+      oCpnn1.edDescr8.Text = NTSCStr(dsDist.Tables("PNNOTE").Rows(0).Item("py_note_8"))
       oCpnn1.ShowDialog()
       If oCpnn1.bOk Then
         dsDist.Tables("PNNOTE").Rows(0).Item("py_note_1") = oCpnn1.edDescr1.Text
@@ -235,8 +234,8 @@ Partial Public Class FRMCGDIST_F
           dsDist.Tables("PNNOTE").AcceptChanges()
         End If
       End With
-    Catch Generate As Exception
-      Dim StrTmp As String = GestError(Generate, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+    Catch ex As Exception
+      Dim StrTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     Finally
       If Not oCpnn1 Is Nothing Then
         oCpnn1.Dispose()
@@ -276,7 +275,7 @@ Partial Public Class FRMCGDIST_F
       oPar1.ctlPar4 = oCleDist.lNumreg
       ' The two values are joined with ";" into one string. The called screen receives them in
       ' that order.
-      oPar1.strOpen = oCleDist.lIIttproesebappo.ToString & ";" & oCleDist.lIItttasks.ToString
+      oPar1.strOpen = oCleDist.lIIttproesec.ToString & ";" & oCleDist.lIItttasks.ToString
       ' Side and sign depend on the due-date type. With type "A", a total of -150 is passed as
       ' side "A" with amount 150, and +150 as side "D". With any other type the sides are swapped.
       ' The amount is always passed as positive.
@@ -346,8 +345,8 @@ Partial Public Class FRMCGDIST_F
         End If
       End If
 
-    Catch Generate As Exception
-      StrTmp = GestError(Generate, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+    Catch ex As Exception
+      StrTmp = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -359,7 +358,7 @@ Partial Public Class FRMCGDIST_F
       If Salva() = False Then
         Exit Sub
       End If
-      Call SetStato(2)
+      Call SetStato(EnumStato.Visual)
       ' No value date is asked for distinta type "2" with due-date type "A", even when value dates
       ' are enabled.
       If oCleDist.bUsaDataValBon And Not (oCleDist.strDistTipo = "2" And oCleDist.strTipoScadenze = "A") Then
@@ -382,9 +381,9 @@ Partial Public Class FRMCGDIST_F
         End If
       End If
       Me.Cursor = Cursors.Default 'cursore di default
-    Catch Generate As Exception
+    Catch ex As Exception
       Me.Cursor = Cursors.Default 'cursore di default
-      StrTmp = GestError(Generate, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      StrTmp = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -401,8 +400,8 @@ Partial Public Class FRMCGDIST_F
       Call Calcolatotali()
 
       oCleDist.bHasChanged = True
-    Catch Generate As Exception
-      Dim StrTmp As String = GestError(Generate, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+    Catch ex As Exception
+      Dim StrTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -410,8 +409,8 @@ Partial Public Class FRMCGDIST_F
     Try
       Call InputDate(1)
       oCleDist.bHasChanged = True
-    Catch Generate As Exception
-      Dim StrTmp As String = GestError(Generate, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+    Catch ex As Exception
+      Dim StrTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -419,8 +418,8 @@ Partial Public Class FRMCGDIST_F
     Try
       Call InputDate(2)
       oCleDist.bHasChanged = True
-    Catch Generate As Exception
-      Dim StrTmp As String = GestError(Generate, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+    Catch ex As Exception
+      Dim StrTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -443,8 +442,8 @@ Partial Public Class FRMCGDIST_F
           textBoxAddValidatingEvent(ctrlStart.Controls(nIterator))
         End If
       Next
-    Catch Generate As Exception
-      Dim StrTmp As String = GestError(Generate, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+    Catch ex As Exception
+      Dim StrTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 
@@ -452,8 +451,8 @@ Partial Public Class FRMCGDIST_F
     Try
       ' Text and old value are compared as strings. The flag is only ever set here, never cleared.
       If NTSCStr(CType(sender, NTSTextBox).Text) <> NTSCStr(CType(sender, NTSTextBox).NTSOldValue) Then oCleDist.bHasChanged = True
-    Catch Generate As Exception
-      Dim StrTmp As String = GestError(Generate, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+    Catch ex As Exception
+      Dim StrTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
     End Try
   End Sub
 

@@ -20,7 +20,7 @@ Partial Public Class FRMCGDIST_F
 
             edEsaltro.Visible = False
 
-            SetStato(0)
+            SetStato(EnumStato.Vuoto)
 
             GctlSetRoules()
 
@@ -65,9 +65,9 @@ Partial Public Class FRMCGDIST_F
 
                 ' The ids are kept on oCleDist so FormClosing resets the same instances that were
                 ' taken here.
-                oCleDist.lIIttproesebappo = oMenu.GetTblInstId("TTPROESEC", False)
+                oCleDist.lIIttproesec = oMenu.GetTblInstId("TTPROESEC", False)
                 oCleDist.lIItttasks = oMenu.GetTblInstId("TTTASKS", False)
-                oMenu.ResetTblInstId("TTPROESEC", False, oCleDist.lIIttproesebappo)
+                oMenu.ResetTblInstId("TTPROESEC", False, oCleDist.lIIttproesec)
                 oMenu.ResetTblInstId("TTTASKS", False, oCleDist.lIItttasks)
 
             End If
@@ -98,7 +98,7 @@ Partial Public Class FRMCGDIST_F
 
     Public Overridable Sub FRMCGDIST_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        ' A new or opened list is saved on close, and a failed save keeps the form open.
+        ' A new or opened slip is saved on close, and a failed save keeps the form open.
         If oCleDist.bNew Or oCleDist.bOpen Then
             If Salva() = False Then
                 e.Cancel = True
@@ -111,7 +111,7 @@ Partial Public Class FRMCGDIST_F
             (oMenu.ModuliSupDittaDitt(DittaCorrente) And 128) <> 0) And _
             (oMenu.ModuliDittaDitt(DittaCorrente) And 131072) <> 0 Then
 
-            oMenu.ResetTblInstId("TTPROESEC", False, oCleDist.lIIttproesebappo)
+            oMenu.ResetTblInstId("TTPROESEC", False, oCleDist.lIIttproesec)
             oMenu.ResetTblInstId("TTTASKS", False, oCleDist.lIItttasks)
 
         End If
@@ -129,9 +129,9 @@ Partial Public Class FRMCGDIST_F
 
     Public Overridable Sub tlbNuovo_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbNuovo.ItemClick
         Dim strDistTipo As String = ""
-        Dim nIdxBtpSc As Integer = 0
-        Dim nBtpSc As Integer = 0
-        Dim objParamPreDoc As CLE__CLDP
+        Dim nPosTippaga As Integer = 0
+        Dim nEscomp As Integer = 0
+        Dim oParam As CLE__CLDP
         Dim dttTbTabPeCg As New DataTable
         Try
             ValidaLastControl()
@@ -140,31 +140,31 @@ Partial Public Class FRMCGDIST_F
             oCleDist.bInApri = True
 
             ' The number is reset first, so a cancelled or failed creation leaves 0 rather than
-            ' the previous list's number.
+            ' the previous slip's number.
             edNumreg.Text = "0"
 
-            objParamPreDoc = New CLE__CLDP
-            objParamPreDoc.dPar1 = NTSCInt(edValuta.Text)
-            objParamPreDoc.strPar1 = ""
-            objParamPreDoc.strPar2 = "BNCGDIST:SELSCAD"
+            oParam = New CLE__CLDP
+            oParam.dPar1 = NTSCInt(edValuta.Text)
+            oParam.strPar1 = ""
+            oParam.strPar2 = "BNCGDIST:SELSCAD"
 
-            oMenu.RunChild("SytaVan", "FRMCGSESC", "", DittaCorrente, "", "BNCGSESC", objParamPreDoc, "", True, True)
+            oMenu.RunChild("SytaVan", "FRMCGSESC", "", DittaCorrente, "", "BNCGSESC", oParam, "", True, True)
 
             ' An empty filter means the selection was cancelled. The Finally block still clears
             ' bInApri.
-            If objParamPreDoc.strPar1 = "" Then
+            If oParam.strPar1 = "" Then
                 Exit Sub
             End If
 
 
             ' The filter is upper-cased so the match works whatever case the selection form used
             ' for the column name.
-            nIdxBtpSc = objParamPreDoc.strPar1.ToUpper.IndexOf("SC_TIPPAGA =")
+            nPosTippaga = oParam.strPar1.ToUpper.IndexOf("SC_TIPPAGA =")
 
             ' "SC_TIPPAGA =" is 12 characters, so offset 13 skips the space after "=" and reads
             ' one character. For "sc_tippaga = 2" this yields "2". The filter must keep exactly
             ' one space there, and the type must be a single digit.
-            strDistTipo = objParamPreDoc.strPar1.Substring(nIdxBtpSc + 13, 1)
+            strDistTipo = oParam.strPar1.Substring(nPosTippaga + 13, 1)
 
             Select Case strDistTipo
                 Case "1"
@@ -179,7 +179,7 @@ Partial Public Class FRMCGDIST_F
                     strDescrDist = oApp.Tr(Me, 128891139215735914, "Accr.Bancario")
             End Select
 
-            ' The number comes from the list type and the current calendar year, not the year of
+            ' The number comes from the slip type and the current calendar year, not the year of
             ' the registration date.
             oCleDist.lDistNum = oCleDist.GenNewNumDist(strDistTipo, Date.Now.Year)
 
@@ -187,17 +187,17 @@ Partial Public Class FRMCGDIST_F
             ' the year typed in edEsaltro.
             Select Case cbEscomp.SelectedValue.ToString
                 Case "C"
-                    nBtpSc = NTSCInt(oCleDist.dttAnaz.Rows(0)("tb_escomp"))
+                    nEscomp = NTSCInt(oCleDist.dttAnaz.Rows(0)("tb_escomp"))
                 Case "P"
-                    nBtpSc = NTSCInt(oCleDist.dttAnaz.Rows(0)("tb_escompp"))
+                    nEscomp = NTSCInt(oCleDist.dttAnaz.Rows(0)("tb_escompp"))
                 Case "A"
-                    nBtpSc = NTSCInt(edEsaltro.Text)
+                    nEscomp = NTSCInt(edEsaltro.Text)
             End Select
 
             Cursor = Cursors.WaitCursor
 
-            If oCleDist.Nuovo(objParamPreDoc.strPar1, objParamPreDoc.dPar1, strDistTipo, Date.Now.Year, oCleDist.lDistNum, _
-                              edDatreg.Text, nBtpSc, cbEscomp.SelectedValue, dsDist) = False Then
+            If oCleDist.Nuovo(oParam.strPar1, oParam.dPar1, strDistTipo, Date.Now.Year, oCleDist.lDistNum, _
+                              edDatreg.Text, nEscomp, cbEscomp.SelectedValue, dsDist) = False Then
 
                 Cursor = Cursors.Default
 
@@ -225,9 +225,9 @@ Partial Public Class FRMCGDIST_F
             ' These are plain text matches on the returned filter, so they only hit with the exact
             ' spacing "SC_TIPPAGA = 1" and "SC_DARAVE = 'D'". Other spacing falls through to the
             ' receivables layout.
-            If (objParamPreDoc.strPar1.ToUpper.IndexOf("SC_TIPPAGA = 1") > -1 Or _
-                objParamPreDoc.strPar1.ToUpper.IndexOf("SC_TIPPAGA = 2") > -1) And _
-                objParamPreDoc.strPar1.ToUpper.IndexOf("SC_DARAVE = 'D'") > -1 Then
+            If (oParam.strPar1.ToUpper.IndexOf("SC_TIPPAGA = 1") > -1 Or _
+                oParam.strPar1.ToUpper.IndexOf("SC_TIPPAGA = 2") > -1) And _
+                oParam.strPar1.ToUpper.IndexOf("SC_DARAVE = 'D'") > -1 Then
 
                 ' Sono tratte o riba per pagamenti
                 Me.sc_conto.Visible = False
@@ -270,7 +270,7 @@ Partial Public Class FRMCGDIST_F
 
             Calcolatotali()
 
-            SetStato(1)
+            SetStato(EnumStato.Nuovo)
 
             ' The number, dates and document count are assigned again after defaults are applied,
             ' so the defaults cannot overwrite them.
@@ -291,17 +291,15 @@ Partial Public Class FRMCGDIST_F
     End Sub
 
     Public Overridable Sub tlbApri_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbApri.ItemClick
-        Dim nNumDoc As Integer = 0
-        Dim nBtpScad As Integer = 0
-        Dim strRagDoc As String = ""
-        Dim strDatScad As String = ""
+        Dim strDescr As String = ""
+        Dim strDatdoc As String = ""
         Dim nConto As Integer = 0
         Dim nContoSpese As Integer = 0
         Dim dTotEuro As Decimal = 0
         Dim dTotEuroSpese As Decimal = 0
         Dim dTotValu As Decimal = 0
         Dim dTotValuSpese As Decimal = 0
-        Dim nRighe As Integer = 0
+        Dim nNumdoc As Integer = 0
         Try
             ValidaLastControl()
 
@@ -320,7 +318,7 @@ Partial Public Class FRMCGDIST_F
             oCleDist.strDatreg = edDatreg.Text
             oCleDist.lNumreg = CLN__STD.NTSCInt(edNumreg.Text)
 
-            If oCleDist.Apri(cbEscomp.SelectedValue, strRagDoc, strDatScad, nConto, nContoSpese, dTotEuro, dTotValu, dTotEuroSpese, dTotValuSpese, dsDist, nRighe) = False Then
+            If oCleDist.Apri(cbEscomp.SelectedValue, strDescr, strDatdoc, nConto, nContoSpese, dTotEuro, dTotValu, dTotEuroSpese, dTotValuSpese, dsDist, nNumdoc) = False Then
 
                 Cursor = Cursors.Default
 
@@ -379,13 +377,13 @@ Partial Public Class FRMCGDIST_F
             edTotContoSpese.Text = dTotEuroSpese.ToString
             edTotContoSpeseV.Text = dTotValuSpese.ToString
 
-            edDescr.Text = strRagDoc
+            edDescr.Text = strDescr
 
             ' This overrides the date set from sc_dtdist above. It takes the registration date, or
-            ' strDatScad when that is not empty.
+            ' strDatdoc when that is not empty.
             edDistData.Text = edDatreg.Text
-            If strDatScad <> "" Then
-                edDistData.Text = strDatScad
+            If strDatdoc <> "" Then
+                edDistData.Text = strDatdoc
             End If
 
             Select Case oCleDist.strDistTipo
@@ -427,11 +425,11 @@ Partial Public Class FRMCGDIST_F
 
             grRighe.DataSource = dcDist
 
-            edNumdoc.Text = nRighe.ToString
+            edNumdoc.Text = nNumdoc.ToString
 
             Me.Calcolatotali()
 
-            SetStato(2)
+            SetStato(EnumStato.Visual)
 
             Me.ColoraGriglia()
 
@@ -447,24 +445,24 @@ Partial Public Class FRMCGDIST_F
     End Sub
 
     Public Overridable Sub tlbApriDaDist_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbApriDaDist.ItemClick
-        Dim oFirmaDist As FRMCGSED1 = Nothing
+        Dim frmSed As FRMCGSED1 = Nothing
         Dim nNumreg As Integer
         Dim strDatreg As String = ""
         nNumreg = 0
         Try
-            oFirmaDist = SOLNONEXNewFormModal("FRMCGSED1")
-            oFirmaDist.Init(oMenu, Nothing, DittaCorrente, Nothing)
-            oFirmaDist.oCleDist = Me.oCleDist
-            oFirmaDist.bNew = False
-            oFirmaDist.ShowDialog()
+            frmSed = NTSNewFormModal("FRMCGSED1")
+            frmSed.Init(oMenu, Nothing, DittaCorrente, Nothing)
+            frmSed.oCleDist = Me.oCleDist
+            frmSed.bNew = False
+            frmSed.ShowDialog()
 
-            If oFirmaDist.bOk = False Then Exit Sub
+            If frmSed.bOk = False Then Exit Sub
 
             Me.Cursor = Cursors.WaitCursor
 
-            If oCleDist.GetDatregNumregDaDist(oFirmaDist.cbTipopag.SelectedValue, _
-                                              NTSCInt(oFirmaDist.edAnno.Text), _
-                                              NTSCInt(oFirmaDist.edNumero.Text), _
+            If oCleDist.GetDatregNumregDaDist(frmSed.cbTipopag.SelectedValue, _
+                                              NTSCInt(frmSed.edAnno.Text), _
+                                              NTSCInt(frmSed.edNumero.Text), _
                                               strDatreg, _
                                               nNumreg) = False Then
                 Me.Cursor = Cursors.Default
@@ -475,7 +473,7 @@ Partial Public Class FRMCGDIST_F
             edDatreg.Text = strDatreg
             edNumreg.Text = CStr(nNumreg)
 
-            ' This reuses the open handler with the date and number found for the list.
+            ' This reuses the open handler with the date and number found for the slip.
             tlbApri_ItemClick(tlbApri, Nothing)
 
             ' The number is written again after opening so the found value stays displayed.
@@ -486,8 +484,8 @@ Partial Public Class FRMCGDIST_F
         Finally
             ' The modal form is disposed on every path, including the early exit when it is not
             ' confirmed.
-            If Not oFirmaDist Is Nothing Then oFirmaDist.Dispose()
-            oFirmaDist = Nothing
+            If Not frmSed Is Nothing Then frmSed.Dispose()
+            frmSed = Nothing
         End Try
     End Sub
 
@@ -501,7 +499,7 @@ Partial Public Class FRMCGDIST_F
             oCleDist.bNew = False
             oCleDist.bOpen = False
 
-            SetStato(0)
+            SetStato(EnumStato.Vuoto)
         Catch ex As Exception
             Dim StrErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
@@ -522,7 +520,7 @@ Partial Public Class FRMCGDIST_F
 
             Cursor = Cursors.Default
 
-            SetStato(0)
+            SetStato(EnumStato.Vuoto)
         Catch ex As Exception
             Cursor = Cursors.Default
             Dim StrErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
@@ -541,7 +539,7 @@ Partial Public Class FRMCGDIST_F
 
             oCleDist.Ripristina()
 
-            SetStato(0)
+            SetStato(EnumStato.Vuoto)
         Catch ex As Exception
             Dim StrErrore As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try

@@ -123,35 +123,35 @@ Partial Public Class FRMCGDIST_F
 
     Public Overridable Sub tlbRecordNuovo_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbRecordNuovo.ItemClick
         Dim strTippaga As String = ""
-        Dim intpos As Integer = 0
+        Dim nPosTippaga As Integer = 0
 
         Try
-            Dim oClep As New CLE__CLDP
+            Dim oParam As New CLE__CLDP
 
-            oClep.dPar1 = NTSCInt(edValuta.Text)
-            oClep.strPar1 = ""
-            oClep.strPar2 = "BNCGDIST:SELSCAD"
+            oParam.dPar1 = NTSCInt(edValuta.Text)
+            oParam.strPar1 = ""
+            oParam.strPar2 = "BNCGDIST:SELSCAD"
             If dsDist.Tables("SCADEN").Rows.Count > 0 Then
                 ' The payment type of the first row already in the slip is passed only when rows
                 ' exist. Otherwise dPar2 keeps its default.
-                oClep.dPar2 = NTSCInt(dsDist.Tables("SCADEN").Rows(0).Item("sc_tippaga"))
+                oParam.dPar2 = NTSCInt(dsDist.Tables("SCADEN").Rows(0).Item("sc_tippaga"))
             End If
-            oMenu.RunChild("SytaVan", "FRMCGSESC", "", DittaCorrente, "", "BNCGSESC", oClep)
+            oMenu.RunChild("SytaVan", "FRMCGSESC", "", DittaCorrente, "", "BNCGSESC", oParam)
             ' strPar1 was cleared before RunChild, so an empty value here means the child returned
             ' no selection.
-            If oClep.strPar1 = "" Then Exit Sub
+            If oParam.strPar1 = "" Then Exit Sub
             ' The filter returned by the selection child is upper-cased only for this search, so
             ' the marker is found whatever case the child used.
-            intpos = oClep.strPar1.ToUpper.IndexOf("SC_TIPPAGA =")
+            nPosTippaga = oParam.strPar1.ToUpper.IndexOf("SC_TIPPAGA =")
             ' "SC_TIPPAGA =" is 12 characters, so +13 skips the marker and the following space and
             ' takes the single character after it. For example, in "sc_tippaga = 3 and ..." the
             ' result is "3".
-            strTippaga = oClep.strPar1.Substring(intpos + 13, 1)
+            strTippaga = oParam.strPar1.Substring(nPosTippaga + 13, 1)
 
             Me.Cursor = Cursors.WaitCursor
             ' dPar1 is read back after the child returns, so RecordNuovo gets whatever value the
             ' child leaves there, not necessarily edValuta.
-            If oCleDist.RecordNuovo(oClep.strPar1, oClep.dPar1) = False Then
+            If oCleDist.RecordNuovo(oParam.strPar1, oParam.dPar1) = False Then
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
@@ -186,7 +186,7 @@ Partial Public Class FRMCGDIST_F
     End Sub
 
     Public Overridable Sub tlbRecordDividi_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbRecordDividi.ItemClick
-        Dim ImpPag1 As Decimal, ImpPag2 As Decimal
+        Dim dResto As Decimal, dRestoV As Decimal
         Dim strRes As String = ""
         Dim dImpVal As Decimal = 0
         Dim dImporto As Decimal = 0
@@ -226,11 +226,11 @@ Partial Public Class FRMCGDIST_F
             ' A zero amount leaves nothing to split, so the row is untouched.
             If dImporto = 0 Then Exit Sub
             ' These are the amounts left after taking out the split part. For example,
-            ' sc_importoda 1000 with 300 split out gives ImpPag1 700, and sc_impvalda 1200 with
-            ' 250 split out gives ImpPag2 950.
-            ImpPag1 = NTSCDec(grvRighe.NTSGetCurrentDataRow.Item("sc_importoda")) - dImporto
-            ImpPag2 = NTSCDec(grvRighe.NTSGetCurrentDataRow.Item("sc_impvalda")) - dImpVal
-            oCleDist.SpezzaRiga(ImpPag1, ImpPag2, dImporto, dImpVal, grvRighe.NTSGetCurrentDataRow.Item("sc_darave").ToString, grvRighe.NTSGetCurrentDataRow)
+            ' sc_importoda 1000 with 300 split out gives dResto 700, and sc_impvalda 1200 with
+            ' 250 split out gives dRestoV 950.
+            dResto = NTSCDec(grvRighe.NTSGetCurrentDataRow.Item("sc_importoda")) - dImporto
+            dRestoV = NTSCDec(grvRighe.NTSGetCurrentDataRow.Item("sc_impvalda")) - dImpVal
+            oCleDist.SpezzaRiga(dResto, dRestoV, dImporto, dImpVal, grvRighe.NTSGetCurrentDataRow.Item("sc_darave").ToString, grvRighe.NTSGetCurrentDataRow)
         Catch ex As Exception
             Dim strMsg As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
@@ -240,7 +240,7 @@ Partial Public Class FRMCGDIST_F
         Try
             ' The toggle's Down state becomes the "S"/"N" flag that the due-item zoom passes as
             ' strIntegr.
-            If DirectCast(tlbIntegr, BarBaseButtonItem).Down = True Then
+            If tlbIntegr.Down = True Then
                 oCleDist.strPnint = "S"
             Else
                 oCleDist.strPnint = "N"
@@ -254,7 +254,7 @@ Partial Public Class FRMCGDIST_F
         Try
             ' Printing always saves first and stops when the save fails.
             If Salva() = False Then Exit Sub
-            SetStato(2)
+            SetStato(EnumStato.Visual)
             Stampa(1)
         Catch ex As Exception
             Dim strMsg As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
@@ -264,7 +264,7 @@ Partial Public Class FRMCGDIST_F
     Public Overridable Sub tlbStampaVideo_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbStampaVideo.ItemClick
         Try
             If Salva() = False Then Exit Sub
-            SetStato(2)
+            SetStato(EnumStato.Visual)
             Stampa(0)
         Catch ex As Exception
             Dim strMsg As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
@@ -361,11 +361,11 @@ Partial Public Class FRMCGDIST_F
     End Sub
 
     Public Overridable Sub tlbStampaEffetti_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbStampaEffetti.ItemClick
-        Dim intInstid As Integer = 0 : Dim sqlStrutt As Object : Dim intLen As Integer = 0
+        Dim intInstid As Integer = 0 : Dim vettReport As Object : Dim nFunz As Integer = 0
         Dim strFilter As String = "" : Dim i As Integer = 0
 
         Try
-            ' Effects are printed only for slip types "1" and "2" with due type "A". Any other
+            ' Bills are printed only for slip types "1" and "2" with due type "A". Any other
             ' combination exits without a message.
             If oCleDist.strDistTipo = "1" Or oCleDist.strDistTipo = "2" Then
                 If oCleDist.strTipoScadenze <> "A" Then Exit Sub
@@ -373,7 +373,7 @@ Partial Public Class FRMCGDIST_F
                 Exit Sub
             End If
             If Salva() = False Then Exit Sub
-            SetStato(2)
+            SetStato(EnumStato.Visual)
             intInstid = oMenu.GetTblInstId("TTSCADEN2", False)
             ' The instance id is reset before filling, so no earlier rows for it reach the report.
             ' It is reset again after the loop and in Catch, so the temporary rows are released
@@ -386,22 +386,22 @@ Partial Public Class FRMCGDIST_F
             ' The selection limits the report to the current company and to the rows written under
             ' this instance id.
             strFilter = "{TTSCADEN2.codditt} = " & CStrSQL(DittaCorrente) & " and {TTSCADEN2.instid} = " & intInstid
-            sqlStrutt = oMenu.ReportPEInit(DittaCorrente, Me, "BSCGDIST", "Reports9", " ", 0, 0, "BSCGSTEF.RPT", False, "Stampa Effetti")
-            If sqlStrutt Is Nothing Then
+            vettReport = oMenu.ReportPEInit(DittaCorrente, Me, "BSCGDIST", "Reports9", " ", 0, 0, "BSCGSTEF.RPT", False, "Stampa Effetti")
+            If vettReport Is Nothing Then
                 oMenu.ResetTblInstId("TTSCADEN2", False, intInstid)
                 Exit Sub
             End If
 
-            ' sqlStrutt is a two-dimensional array with one column per report job. Row 0 holds the
+            ' vettReport is a two-dimensional array with one column per report job. Row 0 holds the
             ' job handle and row 2 its selection formula.
-            For i = LBound(sqlStrutt, 2) To UBound(sqlStrutt, 2)
-                intLen = oMenu.PESetSelectionFormula(NTSCInt(sqlStrutt(0, i)), CrpeResolveFormula(Me, CStr(sqlStrutt(2, i)), strFilter))
-                intLen = oMenu.PESetFormula(NTSCInt(sqlStrutt(0, i)), "DESBANC", ConvStrRpt(lbBanca.Text))
+            For i = LBound(vettReport, 2) To UBound(vettReport, 2)
+                nFunz = oMenu.PESetSelectionFormula(NTSCInt(vettReport(0, i)), CrpeResolveFormula(Me, CStr(vettReport(2, i)), strFilter))
+                nFunz = oMenu.PESetFormula(NTSCInt(vettReport(0, i)), "DESBANC", ConvStrRpt(lbBanca.Text))
                 ' Text values are wrapped in single quotes so the report reads them as string
                 ' literals.
-                intLen = oMenu.PESetFormula(NTSCInt(sqlStrutt(0, i)), "TIPODIST", "'" & strDescrDist & "'")
-                intLen = oMenu.PESetFormula(NTSCInt(sqlStrutt(0, i)), "DATDIST", "'" & edDistData.Text & "'")
-                intLen = oMenu.ReportPEVai(NTSCInt(sqlStrutt(0, i)))
+                nFunz = oMenu.PESetFormula(NTSCInt(vettReport(0, i)), "TIPODIST", "'" & strDescrDist & "'")
+                nFunz = oMenu.PESetFormula(NTSCInt(vettReport(0, i)), "DATDIST", "'" & edDistData.Text & "'")
+                nFunz = oMenu.ReportPEVai(NTSCInt(vettReport(0, i)))
             Next
 
             oMenu.ResetTblInstId("TTSCADEN2", False, intInstid)
@@ -417,7 +417,7 @@ Partial Public Class FRMCGDIST_F
 
         Try
             If Salva() = False Then Exit Sub
-            SetStato(2)
+            SetStato(EnumStato.Visual)
 
             If oCleDist.bUsaDataValBon = True Then
                 'Se devo chiedere la data allora devo rimanere nella InputBox finché non è stata inserita una data valida o la data è vuota

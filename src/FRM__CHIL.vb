@@ -147,8 +147,8 @@ Public Class FRM__CHIL
   End Sub
 
   ''' <summary>
-  ''' Runs the dictionary's scripts tied to the event. Stand-in: this installation has no script
-  ''' engine and no scripts configured.
+  ''' Runs the dictionary's scripts tied to the event: this installation has no script engine
+  ''' and no scripts configured.
   ''' </summary>
   Public Sub NTSScriptExec(ByVal strEvento As String, ByVal frm As Object, ByVal oPar As Object)
   End Sub
@@ -198,10 +198,6 @@ Public Class FRM__CHIL
   ''' <summary>Creates (without Init or showing it) the form of the program named strForm.</summary>
   Public Function NTSNewFormModal(ByVal strForm As String) As Form
     Return oMenu.NuovaForm("SytaVan", strForm)
-  End Function
-
-  Public Function SOLNONEXNewFormModal(ByVal strForm As String) As Form
-    Return NTSNewFormModal(strForm)
   End Function
 
 #End Region

@@ -42,7 +42,7 @@ CREATE TABLE anagra (codditt varchar(12), an_conto int, an_descr1 varchar(60) NO
   an_codfis varchar(16) NOT NULL DEFAULT '', an_pariva varchar(11) NOT NULL DEFAULT '', PRIMARY KEY (codditt, an_conto));
 
 -- Due items. sc_flsaldato/sc_dtsaldato/sc_rgsaldato: settled by that registration; sc_fldis and
--- sc_tipdist/sc_annodist/sc_numdist/sc_dtdist/sc_opdist/sc_codbanc: in that slip
+-- sc_tippaga/sc_annodist/sc_numdist/sc_dtdist/sc_opdist/sc_codbanc: in that slip
 CREATE TABLE scaden (sc_id serial PRIMARY KEY, codditt varchar(12) NOT NULL,
   sc_datsca date, sc_conto int NOT NULL DEFAULT 0, sc_controp int NOT NULL DEFAULT 0,
   sc_annpar int NOT NULL DEFAULT 0, sc_alfpar varchar(2) NOT NULL DEFAULT '', sc_numpar int NOT NULL DEFAULT 0,

@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>Fields and buttons on both screens, and the handlers of the events the screens' files left without one.</summary>
+''' <summary>Fields and buttons on both screens.</summary>
 Public Class CampiTest
   Inherits ProvaBase
 
